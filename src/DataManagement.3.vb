@@ -1,0 +1,232 @@
+Partial Module DataManagement
+
+    ''' <summary>
+    ''' FilePath and WriteHeader are ByRef, so the caller gets back the chosen path and a cleared
+    ''' header flag, and later calls append without asking again. The function returns 0.
+    ''' </summary>
+    Function AddDataRow(Optional ByRef FilePath As String = "", Optional ByRef WriteHeader As Boolean = False)
+
+        Dim StrLn As String
+        Dim Delim, FileExt, ErrMsg As String
+        Dim NewFile As Boolean = False
+        AddDataRow = 0
+
+
+        ' Any failure goes to CatchError, which shows a message and then resumes at the statement
+        ' after the one that failed.
+        On Error GoTo CatchError
+
+        If FilePath = "" Then
+
+            Main.SaveFileDialog1.Filter = "(*.csv)|*.csv|(*.tab)|*.tab|(*.*)|*.*"
+            Main.SaveFileDialog1.Title = "Save Loop Data as..."
+            Main.SaveFileDialog1.DefaultExt = "csv"
+
+            '================= Set initial directory path =================
+            If FilePath <> "" Then
+                Main.SaveFileDialog1.InitialDirectory = FilePath
+            Else
+                Main.SaveFileDialog1.InitialDirectory = InitialWorkingDir
+            End If
+            Main.SaveFileDialog1.FileName = "LoopData"
+            Main.SaveFileDialog1.ShowDialog()
+            FilePath = Main.SaveFileDialog1.FileName
+            '================= Retrieve and save current selected directory path as the initial directory path. =================
+            InitialWorkingDir = CurDir()
+            ' The first write of this call opens the file in Output mode, which empties any
+            ' existing file of that name.
+            NewFile = True
+
+        End If
+
+        '================= Detect file extension and use appropriate delimiter
+        FileExt = Right(FilePath, 3)
+        ' Only these three spellings select tab; "run.tab" gives a tab, while "run.TaB", ".csv" or
+        ' no extension gives a comma.
+        If FileExt = "tab" Or FileExt = "TAB" Or FileExt = "Tab" Then
+            Delim = vbTab
+        Else
+            Delim = ","
+        End If
+
+        '================= Write a header row if requested. =================
+        If WriteHeader = True Then
+
+            StrLn = ""
+            '================= Global information =================
+            StrLn = StrLn & "Unit #" & Delim
+            StrLn = StrLn & "Date" & Delim
+            StrLn = StrLn & "Time" & Delim
+            StrLn = StrLn & "Master CLK MHz" & Delim
+
+            '================= FPGA CONV configuration =================
+            StrLn = StrLn & "CONV Low Int" & Delim
+            StrLn = StrLn & "CONV Low Time" & Delim
+            StrLn = StrLn & "CONV High Int" & Delim
+            StrLn = StrLn & "CONV High Time" & Delim
+            StrLn = StrLn & "CONV selection" & Delim
+            StrLn = StrLn & "CONV Freq Avg" & Delim
+            StrLn = StrLn & "CLK High" & Delim
+            StrLn = StrLn & "CLK Low" & Delim
+            StrLn = StrLn & "CLK Freq" & Delim
+            StrLn = StrLn & "CLK Duty" & Delim
+            StrLn = StrLn & "CLK Cfg" & Delim
+            StrLn = StrLn & "Format (FPGA)" & Delim
+            StrLn = StrLn & "Channel Count" & Delim
+            StrLn = StrLn & "DCLK High" & Delim
+            StrLn = StrLn & "DCLK Low" & Delim
+            StrLn = StrLn & "DCLK Freq" & Delim
+            StrLn = StrLn & "DCLK Duty" & Delim
+            StrLn = StrLn & "CLK Cfg" & Delim
+            StrLn = StrLn & "/DVALID ignore" & Delim
+            StrLn = StrLn & "/DVALID read" & Delim
+            StrLn = StrLn & "DCLK Wait" & Delim
+
+            '================= Visible bit labels =================
+            If Main.Bit15V = True Then StrLn = StrLn & Main.Bit15Text.Text & Delim
+            ' These flags, in this order, must match the data row's bit labels, or the columns
+            ' shift against the header.
+            If Main.Bit14V = True Then StrLn = StrLn & Main.Bit14Text.Text & Delim
+            If Main.Bit13V = True Then StrLn = StrLn & Main.Bit13Text.Text & Delim
+            If Main.Bit12V = True Then StrLn = StrLn & Main.Bit12Text.Text & Delim
+            If Main.Bit11V = True Then StrLn = StrLn & Main.Bit11Text.Text & Delim
+            If Main.Bit10V = True Then StrLn = StrLn & Main.Bit10Text.Text & Delim
+            If Main.Bit9V = True Then StrLn = StrLn & Main.Bit9Text.Text & Delim
+            If Main.Bit8V = True Then StrLn = StrLn & Main.Bit8Text.Text & Delim
+            If Main.Bit7V = True Then StrLn = StrLn & Main.Bit7Text.Text & Delim
+            If Main.Bit6V = True Then StrLn = StrLn & Main.Bit6Text.Text & Delim
+            If Main.Bit5V = True Then StrLn = StrLn & Main.Bit5Text.Text & Delim
+            If Main.Bit4V = True Then StrLn = StrLn & Main.Bit4Text.Text & Delim
+            If Main.Bit3V = True Then StrLn = StrLn & Main.Bit3Text.Text & Delim
+            If Main.Bit2V = True Then StrLn = StrLn & Main.Bit2Text.Text & Delim
+            If Main.Bit1V = True Then StrLn = StrLn & Main.Bit1Text.Text & Delim
+            If Main.Bit0V = True Then StrLn = StrLn & Main.Bit0Text.Text & Delim
+
+            ' Per-channel column names are written only when there are two data sets per channel,
+            ' e.g. ChannelCount "64" and NumDataSets 128. Otherwise the header has just AVG and
+            ' RMS, while data rows still hold one value per data set.
+            If NumDataSets = 2 * Val(Main.ChannelCount.SelectedItem.ToString) Then 'Default
+                ' The blank column separates the fixed fields from the AVG block; the data row
+                ' adds the same blank column so the columns stay aligned.
+                StrLn = StrLn & Delim
+                ' NumDataSets of zero writes no columns.
+                For i = 0 To NumDataSets - 1
+                    StrLn = StrLn & ddcData(i).Name & "_AVG" & Delim
+                Next i
+
+                StrLn = StrLn & Delim
+                For i = 0 To NumDataSets - 1
+                    StrLn = StrLn & ddcData(i).Name & "_RMS" & Delim
+                Next i
+            Else
+                StrLn = StrLn & Delim & "AVG" & Delim & "RMS" & Delim
+            End If
+
+
+            ' After a new file is opened in Output mode, NewFile is cleared so the data row below
+            ' appends instead of overwriting the header.
+            If NewFile = True Then
+                ' File number 1 is fixed and must be closed before it is opened again.
+                FileOpen(1, FilePath, OpenMode.Output)
+                NewFile = False
+            Else
+                FileOpen(1, FilePath, OpenMode.Append)
+            End If
+            PrintLine(1, StrLn)
+            FileClose(1)
+            WriteHeader = False
+        End If
+
+
+        '======================= file data =====================================
+        StrLn = ""
+
+        StrLn = StrLn & Main.UnitNumberText.Text & Delim
+        ' DateString and TimeString give the clock at write time, as MM-dd-yyyy and HH:mm:ss.
+        StrLn = StrLn & DateString & Delim
+        StrLn = StrLn & TimeString & Delim
+        StrLn = StrLn & Main.MasterClkFreq.Text & Delim
+
+
+        StrLn = StrLn & Main.ConvLowInt.Text & Delim & Main.ConvHighIntTime.Text & Delim
+        StrLn = StrLn & Main.ConvHighInt.Text & Delim & Main.ConvLowIntTime.Text & Delim
+
+        ' An empty combo selection raises an error here.
+        StrLn = StrLn & Main.ConvConfigCombo.SelectedItem.ToString() & Delim
+        StrLn = StrLn & Main.ConvSampleFreq.Text & Delim
+
+        StrLn = StrLn & Main.ClkCfgHigh.Text & Delim
+        StrLn = StrLn & Main.ClkCfgLow.Text & Delim
+        StrLn = StrLn & Main.CLKfreq.Text & Delim
+        StrLn = StrLn & Main.CLKduty.Text & Delim
+
+        StrLn = StrLn & Main.DDCCLKConfigCombo.SelectedItem.ToString() & Delim
+        StrLn = StrLn & Main.FormatCombo.SelectedItem.ToString() & Delim
+        StrLn = StrLn & Main.ChannelCount.SelectedItem.ToString() & Delim
+
+        StrLn = StrLn & Main.DclkHigh.Text & Delim
+        StrLn = StrLn & Main.DclkLow.Text & Delim
+        StrLn = StrLn & Main.DCLKfreq.Text & Delim
+        StrLn = StrLn & Main.DCLKduty.Text & Delim
+
+        StrLn = StrLn & Main.DCLKConfigCombo.SelectedItem.ToString() & Delim
+
+        StrLn = StrLn & Main.nDvalidIgnore.Text & Delim
+        StrLn = StrLn & Main.nDvalidIgnore.Text & Delim
+        StrLn = StrLn & Main.DclkWait.Text & Delim
+
+        '================= Visible bit labels =================
+        If Main.Bit15V = True Then StrLn = StrLn & Main.Bit15Text.Text & Delim
+        If Main.Bit14V = True Then StrLn = StrLn & Main.Bit14Text.Text & Delim
+        If Main.Bit13V = True Then StrLn = StrLn & Main.Bit13Text.Text & Delim
+        If Main.Bit12V = True Then StrLn = StrLn & Main.Bit12Text.Text & Delim
+        If Main.Bit11V = True Then StrLn = StrLn & Main.Bit11Text.Text & Delim
+        If Main.Bit10V = True Then StrLn = StrLn & Main.Bit10Text.Text & Delim
+        If Main.Bit9V = True Then StrLn = StrLn & Main.Bit9Text.Text & Delim
+        If Main.Bit8V = True Then StrLn = StrLn & Main.Bit8Text.Text & Delim
+        If Main.Bit7V = True Then StrLn = StrLn & Main.Bit7Text.Text & Delim
+        If Main.Bit6V = True Then StrLn = StrLn & Main.Bit6Text.Text & Delim
+        If Main.Bit5V = True Then StrLn = StrLn & Main.Bit5Text.Text & Delim
+        If Main.Bit4V = True Then StrLn = StrLn & Main.Bit4Text.Text & Delim
+        If Main.Bit3V = True Then StrLn = StrLn & Main.Bit3Text.Text & Delim
+        If Main.Bit2V = True Then StrLn = StrLn & Main.Bit2Text.Text & Delim
+        If Main.Bit1V = True Then StrLn = StrLn & Main.Bit1Text.Text & Delim
+        If Main.Bit0V = True Then StrLn = StrLn & Main.Bit0Text.Text & Delim
+
+
+        StrLn = StrLn & Delim
+
+        For i = 0 To NumDataSets - 1
+            ' Str always uses a period as decimal mark and puts a leading space before
+            ' non-negative values, so a value cannot split a comma-delimited row. For example, 1.5
+            ' gives " 1.5" and -2 gives "-2".
+            StrLn = StrLn & Str(ddcData(i).Yavg) & Delim
+        Next i
+
+        StrLn = StrLn & Delim
+
+        For i = 0 To NumDataSets - 1
+            StrLn = StrLn & Str(ddcData(i).Yrms) & Delim
+        Next i
+
+
+        If NewFile = True Then
+            FileOpen(1, FilePath, OpenMode.Output)
+            NewFile = False
+        Else
+            FileOpen(1, FilePath, OpenMode.Append)
+        End If
+        PrintLine(1, StrLn)
+        FileClose(1)
+
+        '================= Error handling code. =================
+        Exit Function
+CatchError:
+        ErrMsg = GetErrMsgTxt(Err.Number)
+        Main.MainStatusBar.Items(0).Text = "Error Saving Data"
+        MsgBox(ErrMsg)
+        Resume Next
+
+    End Function
+
+End Module

@@ -1,0 +1,14 @@
+#If _MyType = "WindowsForms" Then
+Option Strict On
+Option Explicit On
+
+
+Namespace My
+    
+    Partial Friend Class MyApplication
+        
+        Public Sub New()
+        End Sub
+    End Class
+End Namespace
+#End If
