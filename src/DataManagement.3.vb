@@ -18,19 +18,19 @@ Partial Module DataManagement
 
         If FilePath = "" Then
 
-            Main.SaveFileDialog1.Filter = "(*.csv)|*.csv|(*.tab)|*.tab|(*.*)|*.*"
-            Main.SaveFileDialog1.Title = "Save Loop Data as..."
-            Main.SaveFileDialog1.DefaultExt = "csv"
+            Main_Renamed.SaveFileDialog1.Filter = "(*.csv)|*.csv|(*.tab)|*.tab|(*.*)|*.*"
+            Main_Renamed.SaveFileDialog1.Title = "Save Loop Data as..."
+            Main_Renamed.SaveFileDialog1.DefaultExt = "csv"
 
             '================= Set initial directory path =================
             If FilePath <> "" Then
-                Main.SaveFileDialog1.InitialDirectory = FilePath
+                Main_Renamed.SaveFileDialog1.InitialDirectory = FilePath
             Else
-                Main.SaveFileDialog1.InitialDirectory = InitialWorkingDir
+                Main_Renamed.SaveFileDialog1.InitialDirectory = InitialWorkingDir
             End If
-            Main.SaveFileDialog1.FileName = "LoopData"
-            Main.SaveFileDialog1.ShowDialog()
-            FilePath = Main.SaveFileDialog1.FileName
+            Main_Renamed.SaveFileDialog1.FileName = "LoopData"
+            Main_Renamed.SaveFileDialog1.ShowDialog()
+            FilePath = Main_Renamed.SaveFileDialog1.FileName
             '================= Retrieve and save current selected directory path as the initial directory path. =================
             InitialWorkingDir = CurDir()
             ' The first write of this call opens the file in Output mode, which empties any
@@ -83,29 +83,29 @@ Partial Module DataManagement
             StrLn = StrLn & "DCLK Wait" & Delim
 
             '================= Visible bit labels =================
-            If Main.Bit15V = True Then StrLn = StrLn & Main.Bit15Text.Text & Delim
+            If Main_Renamed.Bit15V = True Then StrLn = StrLn & Main_Renamed.Bit15Text.Text & Delim
             ' These flags, in this order, must match the data row's bit labels, or the columns
             ' shift against the header.
-            If Main.Bit14V = True Then StrLn = StrLn & Main.Bit14Text.Text & Delim
-            If Main.Bit13V = True Then StrLn = StrLn & Main.Bit13Text.Text & Delim
-            If Main.Bit12V = True Then StrLn = StrLn & Main.Bit12Text.Text & Delim
-            If Main.Bit11V = True Then StrLn = StrLn & Main.Bit11Text.Text & Delim
-            If Main.Bit10V = True Then StrLn = StrLn & Main.Bit10Text.Text & Delim
-            If Main.Bit9V = True Then StrLn = StrLn & Main.Bit9Text.Text & Delim
-            If Main.Bit8V = True Then StrLn = StrLn & Main.Bit8Text.Text & Delim
-            If Main.Bit7V = True Then StrLn = StrLn & Main.Bit7Text.Text & Delim
-            If Main.Bit6V = True Then StrLn = StrLn & Main.Bit6Text.Text & Delim
-            If Main.Bit5V = True Then StrLn = StrLn & Main.Bit5Text.Text & Delim
-            If Main.Bit4V = True Then StrLn = StrLn & Main.Bit4Text.Text & Delim
-            If Main.Bit3V = True Then StrLn = StrLn & Main.Bit3Text.Text & Delim
-            If Main.Bit2V = True Then StrLn = StrLn & Main.Bit2Text.Text & Delim
-            If Main.Bit1V = True Then StrLn = StrLn & Main.Bit1Text.Text & Delim
-            If Main.Bit0V = True Then StrLn = StrLn & Main.Bit0Text.Text & Delim
+            If Main_Renamed.Bit14V = True Then StrLn = StrLn & Main_Renamed.Bit14Text.Text & Delim
+            If Main_Renamed.Bit13V = True Then StrLn = StrLn & Main_Renamed.Bit13Text.Text & Delim
+            If Main_Renamed.Bit12V = True Then StrLn = StrLn & Main_Renamed.Bit12Text.Text & Delim
+            If Main_Renamed.Bit11V = True Then StrLn = StrLn & Main_Renamed.Bit11Text.Text & Delim
+            If Main_Renamed.Bit10V = True Then StrLn = StrLn & Main_Renamed.Bit10Text.Text & Delim
+            If Main_Renamed.Bit9V = True Then StrLn = StrLn & Main_Renamed.Bit9Text.Text & Delim
+            If Main_Renamed.Bit8V = True Then StrLn = StrLn & Main_Renamed.Bit8Text.Text & Delim
+            If Main_Renamed.Bit7V = True Then StrLn = StrLn & Main_Renamed.Bit7Text.Text & Delim
+            If Main_Renamed.Bit6V = True Then StrLn = StrLn & Main_Renamed.Bit6Text.Text & Delim
+            If Main_Renamed.Bit5V = True Then StrLn = StrLn & Main_Renamed.Bit5Text.Text & Delim
+            If Main_Renamed.Bit4V = True Then StrLn = StrLn & Main_Renamed.Bit4Text.Text & Delim
+            If Main_Renamed.Bit3V = True Then StrLn = StrLn & Main_Renamed.Bit3Text.Text & Delim
+            If Main_Renamed.Bit2V = True Then StrLn = StrLn & Main_Renamed.Bit2Text.Text & Delim
+            If Main_Renamed.Bit1V = True Then StrLn = StrLn & Main_Renamed.Bit1Text.Text & Delim
+            If Main_Renamed.Bit0V = True Then StrLn = StrLn & Main_Renamed.Bit0Text.Text & Delim
 
             ' Per-channel column names are written only when there are two data sets per channel,
             ' e.g. ChannelCount "64" and NumDataSets 128. Otherwise the header has just AVG and
             ' RMS, while data rows still hold one value per data set.
-            If NumDataSets = 2 * Val(Main.ChannelCount.SelectedItem.ToString) Then 'Default
+            If NumDataSets = 2 * Val(Main_Renamed.ChannelCount.SelectedItem.ToString) Then 'Default
                 ' The blank column separates the fixed fields from the AVG block; the data row
                 ' adds the same blank column so the columns stay aligned.
                 StrLn = StrLn & Delim
@@ -141,57 +141,57 @@ Partial Module DataManagement
         '======================= file data =====================================
         StrLn = ""
 
-        StrLn = StrLn & Main.UnitNumberText.Text & Delim
+        StrLn = StrLn & Main_Renamed.UnitNumberText.Text & Delim
         ' DateString and TimeString give the clock at write time, as MM-dd-yyyy and HH:mm:ss.
         StrLn = StrLn & DateString & Delim
         StrLn = StrLn & TimeString & Delim
-        StrLn = StrLn & Main.MasterClkFreq.Text & Delim
+        StrLn = StrLn & Main_Renamed.MasterClkFreq.Text & Delim
 
 
-        StrLn = StrLn & Main.ConvLowInt.Text & Delim & Main.ConvHighIntTime.Text & Delim
-        StrLn = StrLn & Main.ConvHighInt.Text & Delim & Main.ConvLowIntTime.Text & Delim
+        StrLn = StrLn & Main_Renamed.ConvLowInt.Text & Delim & Main_Renamed.ConvHighIntTime.Text & Delim
+        StrLn = StrLn & Main_Renamed.ConvHighInt.Text & Delim & Main_Renamed.ConvLowIntTime.Text & Delim
 
         ' An empty combo selection raises an error here.
-        StrLn = StrLn & Main.ConvConfigCombo.SelectedItem.ToString() & Delim
-        StrLn = StrLn & Main.ConvSampleFreq.Text & Delim
+        StrLn = StrLn & Main_Renamed.ConvConfigCombo.SelectedItem.ToString() & Delim
+        StrLn = StrLn & Main_Renamed.ConvSampleFreq.Text & Delim
 
-        StrLn = StrLn & Main.ClkCfgHigh.Text & Delim
-        StrLn = StrLn & Main.ClkCfgLow.Text & Delim
-        StrLn = StrLn & Main.CLKfreq.Text & Delim
-        StrLn = StrLn & Main.CLKduty.Text & Delim
+        StrLn = StrLn & Main_Renamed.ClkCfgHigh.Text & Delim
+        StrLn = StrLn & Main_Renamed.ClkCfgLow.Text & Delim
+        StrLn = StrLn & Main_Renamed.CLKfreq.Text & Delim
+        StrLn = StrLn & Main_Renamed.CLKduty.Text & Delim
 
-        StrLn = StrLn & Main.DDCCLKConfigCombo.SelectedItem.ToString() & Delim
-        StrLn = StrLn & Main.FormatCombo.SelectedItem.ToString() & Delim
-        StrLn = StrLn & Main.ChannelCount.SelectedItem.ToString() & Delim
+        StrLn = StrLn & Main_Renamed.DDCCLKConfigCombo.SelectedItem.ToString() & Delim
+        StrLn = StrLn & Main_Renamed.FormatCombo.SelectedItem.ToString() & Delim
+        StrLn = StrLn & Main_Renamed.ChannelCount.SelectedItem.ToString() & Delim
 
-        StrLn = StrLn & Main.DclkHigh.Text & Delim
-        StrLn = StrLn & Main.DclkLow.Text & Delim
-        StrLn = StrLn & Main.DCLKfreq.Text & Delim
-        StrLn = StrLn & Main.DCLKduty.Text & Delim
+        StrLn = StrLn & Main_Renamed.DclkHigh.Text & Delim
+        StrLn = StrLn & Main_Renamed.DclkLow.Text & Delim
+        StrLn = StrLn & Main_Renamed.DCLKfreq.Text & Delim
+        StrLn = StrLn & Main_Renamed.DCLKduty.Text & Delim
 
-        StrLn = StrLn & Main.DCLKConfigCombo.SelectedItem.ToString() & Delim
+        StrLn = StrLn & Main_Renamed.DCLKConfigCombo.SelectedItem.ToString() & Delim
 
-        StrLn = StrLn & Main.nDvalidIgnore.Text & Delim
-        StrLn = StrLn & Main.nDvalidIgnore.Text & Delim
-        StrLn = StrLn & Main.DclkWait.Text & Delim
+        StrLn = StrLn & Main_Renamed.nDvalidIgnore.Text & Delim
+        StrLn = StrLn & Main_Renamed.nDvalidIgnore.Text & Delim
+        StrLn = StrLn & Main_Renamed.DclkWait.Text & Delim
 
         '================= Visible bit labels =================
-        If Main.Bit15V = True Then StrLn = StrLn & Main.Bit15Text.Text & Delim
-        If Main.Bit14V = True Then StrLn = StrLn & Main.Bit14Text.Text & Delim
-        If Main.Bit13V = True Then StrLn = StrLn & Main.Bit13Text.Text & Delim
-        If Main.Bit12V = True Then StrLn = StrLn & Main.Bit12Text.Text & Delim
-        If Main.Bit11V = True Then StrLn = StrLn & Main.Bit11Text.Text & Delim
-        If Main.Bit10V = True Then StrLn = StrLn & Main.Bit10Text.Text & Delim
-        If Main.Bit9V = True Then StrLn = StrLn & Main.Bit9Text.Text & Delim
-        If Main.Bit8V = True Then StrLn = StrLn & Main.Bit8Text.Text & Delim
-        If Main.Bit7V = True Then StrLn = StrLn & Main.Bit7Text.Text & Delim
-        If Main.Bit6V = True Then StrLn = StrLn & Main.Bit6Text.Text & Delim
-        If Main.Bit5V = True Then StrLn = StrLn & Main.Bit5Text.Text & Delim
-        If Main.Bit4V = True Then StrLn = StrLn & Main.Bit4Text.Text & Delim
-        If Main.Bit3V = True Then StrLn = StrLn & Main.Bit3Text.Text & Delim
-        If Main.Bit2V = True Then StrLn = StrLn & Main.Bit2Text.Text & Delim
-        If Main.Bit1V = True Then StrLn = StrLn & Main.Bit1Text.Text & Delim
-        If Main.Bit0V = True Then StrLn = StrLn & Main.Bit0Text.Text & Delim
+        If Main_Renamed.Bit15V = True Then StrLn = StrLn & Main_Renamed.Bit15Text.Text & Delim
+        If Main_Renamed.Bit14V = True Then StrLn = StrLn & Main_Renamed.Bit14Text.Text & Delim
+        If Main_Renamed.Bit13V = True Then StrLn = StrLn & Main_Renamed.Bit13Text.Text & Delim
+        If Main_Renamed.Bit12V = True Then StrLn = StrLn & Main_Renamed.Bit12Text.Text & Delim
+        If Main_Renamed.Bit11V = True Then StrLn = StrLn & Main_Renamed.Bit11Text.Text & Delim
+        If Main_Renamed.Bit10V = True Then StrLn = StrLn & Main_Renamed.Bit10Text.Text & Delim
+        If Main_Renamed.Bit9V = True Then StrLn = StrLn & Main_Renamed.Bit9Text.Text & Delim
+        If Main_Renamed.Bit8V = True Then StrLn = StrLn & Main_Renamed.Bit8Text.Text & Delim
+        If Main_Renamed.Bit7V = True Then StrLn = StrLn & Main_Renamed.Bit7Text.Text & Delim
+        If Main_Renamed.Bit6V = True Then StrLn = StrLn & Main_Renamed.Bit6Text.Text & Delim
+        If Main_Renamed.Bit5V = True Then StrLn = StrLn & Main_Renamed.Bit5Text.Text & Delim
+        If Main_Renamed.Bit4V = True Then StrLn = StrLn & Main_Renamed.Bit4Text.Text & Delim
+        If Main_Renamed.Bit3V = True Then StrLn = StrLn & Main_Renamed.Bit3Text.Text & Delim
+        If Main_Renamed.Bit2V = True Then StrLn = StrLn & Main_Renamed.Bit2Text.Text & Delim
+        If Main_Renamed.Bit1V = True Then StrLn = StrLn & Main_Renamed.Bit1Text.Text & Delim
+        If Main_Renamed.Bit0V = True Then StrLn = StrLn & Main_Renamed.Bit0Text.Text & Delim
 
 
         StrLn = StrLn & Delim
@@ -223,7 +223,7 @@ Partial Module DataManagement
         Exit Function
 CatchError:
         ErrMsg = GetErrMsgTxt(Err.Number)
-        Main.MainStatusBar.Items(0).Text = "Error Saving Data"
+        Main_Renamed.MainStatusBar.Items(0).Text = "Error Saving Data"
         MsgBox(ErrMsg)
         Resume Next
 

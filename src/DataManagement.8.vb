@@ -504,23 +504,23 @@ Partial Module DataManagement
         ReDim ShortIndex(0)
         ShortIndex = Nothing
 
-        GC.Collect()
+        System.GC.Collect()
 
         Exit Function
 Cancel_TakingData:
         TakeAVGData.ErrMessage = "Cancelled read"
-        GC.Collect()
+        System.GC.Collect()
         Exit Function
 ErrorTakingData:
 
         TakeAVGData.ErrMessage = "USB error"
-        GC.Collect()
+        System.GC.Collect()
         Main_Renamed.CancelRead.Enabled = False
         Exit Function
 ' Reached for an unsupported channel count or a failed command in the poll loop. ErrMessage keeps
 ' its default text and ErrCode stays -1.
 ErrorTakeData:
-        GC.Collect()
+        System.GC.Collect()
         Main_Renamed.CancelRead.Enabled = False
 Exit_Function:
     End Function

@@ -198,7 +198,7 @@ Partial Friend Class Main_Renamed
                         ' comma; otherwise ChrCnt is still 0 after the first pass and the handler
                         ' jumps to the error exit. The loop stops with CommaPos2 on the 55th comma
                         ' and CommaPos1 on the 56th.
-                        If Right(Left(InputString, CommaPos1), 1) = "," Then
+                        If VB.Right(VB.Left(InputString, CommaPos1), 1) = "," Then
                             ChrCnt = ChrCnt + 1
                         End If
                         If ChrCnt = 55 Then CommaPos2 = CommaPos1
@@ -214,11 +214,11 @@ Partial Friend Class Main_Renamed
                     ' The field taken ends at the 55th comma and is as long as the gap to the
                     ' 56th. Example: commas at 40 and 44 give Right(Left(s, 40), 4), which is the
                     ' three characters before position 40 plus that comma. Val stops at the comma.
-                    Value = Val(Right(Left(InputString, CommaPos2), CommaPos1 - CommaPos2))
+                    Value = Val(VB.Right(VB.Left(InputString, CommaPos2), CommaPos1 - CommaPos2))
                     ' The bit read back is the second character from the right of the DEC2BIN
                     ' text. Option Strict Off lets this one-character string be compared with the
                     ' number 1.
-                    If Left(Right(DEC2BIN(Value, 8, True), 2), 1) = 1 Then
+                    If VB.Left(VB.Right(DEC2BIN(Value, 8, True), 2), 1) = 1 Then
                         TopComp = TopComp & "1"
                     Else
                         TopComp = TopComp & "0"
@@ -238,7 +238,7 @@ Partial Friend Class Main_Renamed
                     ChrCnt = 0
                     CommaPos1 = 1
                     Do While True
-                        If Right(Left(InputString, CommaPos1), 1) = "," Then
+                        If VB.Right(VB.Left(InputString, CommaPos1), 1) = "," Then
                             ChrCnt = ChrCnt + 1
                         End If
                         If ChrCnt = 55 Then CommaPos2 = CommaPos1
@@ -251,8 +251,8 @@ Partial Friend Class Main_Renamed
                         End Select
                         CommaPos1 = CommaPos1 + 1
                     Loop
-                    Value = Val(Right(Left(InputString, CommaPos2), CommaPos1 - CommaPos2))
-                    If Left(Right(DEC2BIN(Value, 8, True), 2), 1) = 1 Then
+                    Value = Val(VB.Right(VB.Left(InputString, CommaPos2), CommaPos1 - CommaPos2))
+                    If VB.Left(VB.Right(DEC2BIN(Value, 8, True), 2), 1) = 1 Then
                         BottomComp = BottomComp & "1"
                     Else
                         BottomComp = BottomComp & "0"
@@ -291,7 +291,7 @@ Partial Friend Class Main_Renamed
                     ChrCnt = 0
                     CommaPos1 = 1
                     Do While True
-                        If Right(Left(InputString, CommaPos1), 1) = "," Then
+                        If VB.Right(VB.Left(InputString, CommaPos1), 1) = "," Then
                             ChrCnt = ChrCnt + 1
                         End If
                         If ChrCnt = 55 Then CommaPos2 = CommaPos1
@@ -304,8 +304,8 @@ Partial Friend Class Main_Renamed
                         End Select
                         CommaPos1 = CommaPos1 + 1
                     Loop
-                    Value = Val(Right(Left(InputString, CommaPos2), CommaPos1 - CommaPos2))
-                    If Left(Right(DEC2BIN(Value, 8, True), 2), 1) = 1 Then
+                    Value = Val(VB.Right(VB.Left(InputString, CommaPos2), CommaPos1 - CommaPos2))
+                    If VB.Left(VB.Right(DEC2BIN(Value, 8, True), 2), 1) = 1 Then
                         TopComp = TopComp & "1"
                     Else
                         TopComp = TopComp & "0"
@@ -323,15 +323,15 @@ Partial Friend Class Main_Renamed
                     ChrCnt = 0
                     CommaPos1 = 1
                     Do While True
-                        If Right(Left(InputString, CommaPos1), 1) = "," Then
+                        If VB.Right(VB.Left(InputString, CommaPos1), 1) = "," Then
                             ChrCnt = ChrCnt + 1
                         End If
                         If ChrCnt = 55 Then CommaPos2 = CommaPos1
                         If ChrCnt = 56 Then Exit Do
                         CommaPos1 = CommaPos1 + 1
                     Loop
-                    Value = Val(Right(Left(InputString, CommaPos2), CommaPos1 - CommaPos2))
-                    If Left(Right(DEC2BIN(Value, 8, True), 2), 1) = 1 Then
+                    Value = Val(VB.Right(VB.Left(InputString, CommaPos2), CommaPos1 - CommaPos2))
+                    If VB.Left(VB.Right(DEC2BIN(Value, 8, True), 2), 1) = 1 Then
                         BottomComp = BottomComp & "1"
                     Else
                         BottomComp = BottomComp & "0"
@@ -364,77 +364,77 @@ Partial Friend Class Main_Renamed
         If Len(TMInput) = 12 Then
             ' Position 1 of TMInput is Bit11 and position 12 is Bit0. Only the first 12 of the 16
             ' characters read into TopComp and BottomComp are compared.
-            ToolTip1.SetToolTip(Bit11Text, "Input:" & Right(Left(TMInput, 1), 1) & " Top:" & Right(Left(TopComp, 1), 1) & " Bottom:" & Right(Left(BottomComp, 1), 1))
+            ToolTip1.SetToolTip(Bit11Text, "Input:" & VB.Right(VB.Left(TMInput, 1), 1) & " Top:" & VB.Right(VB.Left(TopComp, 1), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 1), 1))
             ' A bit passes only if the input, top and bottom characters all match. A pass gets the
             ' OLE system colour &H80000012. A fail gets &HC0, which FromOle reads as red 192,
             ' green 0, blue 0.
-            If Right(Left(TMInput, 1), 1) = Right(Left(TopComp, 1), 1) And Right(Left(TMInput, 1), 1) = Right(Left(BottomComp, 1), 1) Then
+            If VB.Right(VB.Left(TMInput, 1), 1) = VB.Right(VB.Left(TopComp, 1), 1) And VB.Right(VB.Left(TMInput, 1), 1) = VB.Right(VB.Left(BottomComp, 1), 1) Then
                 Bit11Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
             Else
                 Bit11Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
             End If
-            ToolTip1.SetToolTip(Bit10Text, "Input:" & Right(Left(TMInput, 2), 1) & " Top:" & Right(Left(TopComp, 2), 1) & " Bottom:" & Right(Left(BottomComp, 2), 1))
-            If Right(Left(TMInput, 2), 1) = Right(Left(TopComp, 2), 1) And Right(Left(TMInput, 2), 1) = Right(Left(BottomComp, 2), 1) Then
+            ToolTip1.SetToolTip(Bit10Text, "Input:" & VB.Right(VB.Left(TMInput, 2), 1) & " Top:" & VB.Right(VB.Left(TopComp, 2), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 2), 1))
+            If VB.Right(VB.Left(TMInput, 2), 1) = VB.Right(VB.Left(TopComp, 2), 1) And VB.Right(VB.Left(TMInput, 2), 1) = VB.Right(VB.Left(BottomComp, 2), 1) Then
                 Bit10Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
             Else
                 Bit10Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
             End If
-            ToolTip1.SetToolTip(Bit9Text, "Input:" & Right(Left(TMInput, 3), 1) & " Top:" & Right(Left(TopComp, 3), 1) & " Bottom:" & Right(Left(BottomComp, 3), 1))
-            If Right(Left(TMInput, 3), 1) = Right(Left(TopComp, 3), 1) And Right(Left(TMInput, 3), 1) = Right(Left(BottomComp, 3), 1) Then
+            ToolTip1.SetToolTip(Bit9Text, "Input:" & VB.Right(VB.Left(TMInput, 3), 1) & " Top:" & VB.Right(VB.Left(TopComp, 3), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 3), 1))
+            If VB.Right(VB.Left(TMInput, 3), 1) = VB.Right(VB.Left(TopComp, 3), 1) And VB.Right(VB.Left(TMInput, 3), 1) = VB.Right(VB.Left(BottomComp, 3), 1) Then
                 Bit9Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
             Else
                 Bit9Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
             End If
-            ToolTip1.SetToolTip(Bit8Text, "Input:" & Right(Left(TMInput, 4), 1) & " Top:" & Right(Left(TopComp, 4), 1) & " Bottom:" & Right(Left(BottomComp, 4), 1))
-            If Right(Left(TMInput, 4), 1) = Right(Left(TopComp, 4), 1) And Right(Left(TMInput, 4), 1) = Right(Left(BottomComp, 4), 1) Then
+            ToolTip1.SetToolTip(Bit8Text, "Input:" & VB.Right(VB.Left(TMInput, 4), 1) & " Top:" & VB.Right(VB.Left(TopComp, 4), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 4), 1))
+            If VB.Right(VB.Left(TMInput, 4), 1) = VB.Right(VB.Left(TopComp, 4), 1) And VB.Right(VB.Left(TMInput, 4), 1) = VB.Right(VB.Left(BottomComp, 4), 1) Then
                 Bit8Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
             Else
                 Bit8Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
             End If
-            ToolTip1.SetToolTip(Bit7Text, "Input:" & Right(Left(TMInput, 5), 1) & " Top:" & Right(Left(TopComp, 5), 1) & " Bottom:" & Right(Left(BottomComp, 5), 1))
-            If Right(Left(TMInput, 5), 1) = Right(Left(TopComp, 5), 1) And Right(Left(TMInput, 5), 1) = Right(Left(BottomComp, 5), 1) Then
+            ToolTip1.SetToolTip(Bit7Text, "Input:" & VB.Right(VB.Left(TMInput, 5), 1) & " Top:" & VB.Right(VB.Left(TopComp, 5), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 5), 1))
+            If VB.Right(VB.Left(TMInput, 5), 1) = VB.Right(VB.Left(TopComp, 5), 1) And VB.Right(VB.Left(TMInput, 5), 1) = VB.Right(VB.Left(BottomComp, 5), 1) Then
                 Bit7Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
             Else
                 Bit7Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
             End If
-            ToolTip1.SetToolTip(Bit6Text, "Input:" & Right(Left(TMInput, 6), 1) & " Top:" & Right(Left(TopComp, 6), 1) & " Bottom:" & Right(Left(BottomComp, 6), 1))
-            If Right(Left(TMInput, 6), 1) = Right(Left(TopComp, 6), 1) And Right(Left(TMInput, 6), 1) = Right(Left(BottomComp, 6), 1) Then
+            ToolTip1.SetToolTip(Bit6Text, "Input:" & VB.Right(VB.Left(TMInput, 6), 1) & " Top:" & VB.Right(VB.Left(TopComp, 6), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 6), 1))
+            If VB.Right(VB.Left(TMInput, 6), 1) = VB.Right(VB.Left(TopComp, 6), 1) And VB.Right(VB.Left(TMInput, 6), 1) = VB.Right(VB.Left(BottomComp, 6), 1) Then
                 Bit6Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
             Else
                 Bit6Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
             End If
-            ToolTip1.SetToolTip(Bit5Text, "Input:" & Right(Left(TMInput, 7), 1) & " Top:" & Right(Left(TopComp, 7), 1) & " Bottom:" & Right(Left(BottomComp, 7), 1))
-            If Right(Left(TMInput, 7), 1) = Right(Left(TopComp, 7), 1) And Right(Left(TMInput, 7), 1) = Right(Left(BottomComp, 7), 1) Then
+            ToolTip1.SetToolTip(Bit5Text, "Input:" & VB.Right(VB.Left(TMInput, 7), 1) & " Top:" & VB.Right(VB.Left(TopComp, 7), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 7), 1))
+            If VB.Right(VB.Left(TMInput, 7), 1) = VB.Right(VB.Left(TopComp, 7), 1) And VB.Right(VB.Left(TMInput, 7), 1) = VB.Right(VB.Left(BottomComp, 7), 1) Then
                 Bit5Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
             Else
                 Bit5Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
             End If
-            ToolTip1.SetToolTip(Bit4Text, "Input:" & Right(Left(TMInput, 8), 1) & " Top:" & Right(Left(TopComp, 8), 1) & " Bottom:" & Right(Left(BottomComp, 8), 1))
-            If Right(Left(TMInput, 8), 1) = Right(Left(TopComp, 8), 1) And Right(Left(TMInput, 8), 1) = Right(Left(BottomComp, 8), 1) Then
+            ToolTip1.SetToolTip(Bit4Text, "Input:" & VB.Right(VB.Left(TMInput, 8), 1) & " Top:" & VB.Right(VB.Left(TopComp, 8), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 8), 1))
+            If VB.Right(VB.Left(TMInput, 8), 1) = VB.Right(VB.Left(TopComp, 8), 1) And VB.Right(VB.Left(TMInput, 8), 1) = VB.Right(VB.Left(BottomComp, 8), 1) Then
                 Bit4Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
             Else
                 Bit4Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
             End If
-            ToolTip1.SetToolTip(Bit3Text, "Input:" & Right(Left(TMInput, 9), 1) & " Top:" & Right(Left(TopComp, 9), 1) & " Bottom:" & Right(Left(BottomComp, 9), 1))
-            If Right(Left(TMInput, 9), 1) = Right(Left(TopComp, 9), 1) And Right(Left(TMInput, 9), 1) = Right(Left(BottomComp, 9), 1) Then
+            ToolTip1.SetToolTip(Bit3Text, "Input:" & VB.Right(VB.Left(TMInput, 9), 1) & " Top:" & VB.Right(VB.Left(TopComp, 9), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 9), 1))
+            If VB.Right(VB.Left(TMInput, 9), 1) = VB.Right(VB.Left(TopComp, 9), 1) And VB.Right(VB.Left(TMInput, 9), 1) = VB.Right(VB.Left(BottomComp, 9), 1) Then
                 Bit3Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
             Else
                 Bit3Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
             End If
-            ToolTip1.SetToolTip(Bit2Text, "Input:" & Right(Left(TMInput, 10), 1) & " Top:" & Right(Left(TopComp, 10), 1) & " Bottom:" & Right(Left(BottomComp, 10), 1))
-            If Right(Left(TMInput, 10), 1) = Right(Left(TopComp, 10), 1) And Right(Left(TMInput, 10), 1) = Right(Left(BottomComp, 10), 1) Then
+            ToolTip1.SetToolTip(Bit2Text, "Input:" & VB.Right(VB.Left(TMInput, 10), 1) & " Top:" & VB.Right(VB.Left(TopComp, 10), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 10), 1))
+            If VB.Right(VB.Left(TMInput, 10), 1) = VB.Right(VB.Left(TopComp, 10), 1) And VB.Right(VB.Left(TMInput, 10), 1) = VB.Right(VB.Left(BottomComp, 10), 1) Then
                 Bit2Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
             Else
                 Bit2Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
             End If
-            ToolTip1.SetToolTip(Bit1Text, "Input:" & Right(Left(TMInput, 11), 1) & " Top:" & Right(Left(TopComp, 11), 1) & " Bottom:" & Right(Left(BottomComp, 11), 1))
-            If Right(Left(TMInput, 11), 1) = Right(Left(TopComp, 11), 1) And Right(Left(TMInput, 11), 1) = Right(Left(BottomComp, 11), 1) Then
+            ToolTip1.SetToolTip(Bit1Text, "Input:" & VB.Right(VB.Left(TMInput, 11), 1) & " Top:" & VB.Right(VB.Left(TopComp, 11), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 11), 1))
+            If VB.Right(VB.Left(TMInput, 11), 1) = VB.Right(VB.Left(TopComp, 11), 1) And VB.Right(VB.Left(TMInput, 11), 1) = VB.Right(VB.Left(BottomComp, 11), 1) Then
                 Bit1Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
             Else
                 Bit1Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
             End If
-            ToolTip1.SetToolTip(Bit0Text, "Input:" & Right(Left(TMInput, 12), 1) & " Top:" & Right(Left(TopComp, 12), 1) & " Bottom:" & Right(Left(BottomComp, 12), 1))
-            If Right(Left(TMInput, 12), 1) = Right(Left(TopComp, 12), 1) And Right(Left(TMInput, 12), 1) = Right(Left(BottomComp, 12), 1) Then
+            ToolTip1.SetToolTip(Bit0Text, "Input:" & VB.Right(VB.Left(TMInput, 12), 1) & " Top:" & VB.Right(VB.Left(TopComp, 12), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 12), 1))
+            If VB.Right(VB.Left(TMInput, 12), 1) = VB.Right(VB.Left(TopComp, 12), 1) And VB.Right(VB.Left(TMInput, 12), 1) = VB.Right(VB.Left(BottomComp, 12), 1) Then
                 Bit0Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
             Else
                 Bit0Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)

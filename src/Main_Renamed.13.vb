@@ -10,6 +10,7 @@ Imports ZedGraph.Axis
 Imports ZedGraph.CurveItem
 Imports ZedGraph.ZedGraphControl
 Imports ZedGraph.PaneBase
+Imports Color = System.Drawing.Color
 
 Partial Friend Class Main_Renamed
     Inherits System.Windows.Forms.Form

@@ -384,11 +384,13 @@ Partial Friend Class Main_Renamed
     ''' </summary>
     Private Sub ConvLowInt_Validated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ConvLowInt.Validated
         EvaluateDerivedParameters(eventSender, eventArgs)
+        Evaluate_Text_Change()
 
     End Sub
 
     Private Sub ConvHighInt_Validated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ConvHighInt.Validated
         EvaluateDerivedParameters(eventSender, eventArgs)
+        Evaluate_Text_Change()
 
     End Sub
 
@@ -474,11 +476,13 @@ Partial Friend Class Main_Renamed
 
     Private Sub CONVHighWait_Validated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CONVHighWait.Validated
         EvaluateDerivedParameters(eventSender, eventArgs)
+        Evaluate_Text_Change()
 
     End Sub
 
     Private Sub CONVLowWait_Validated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CONVLowWait.Validated
         EvaluateDerivedParameters(eventSender, eventArgs)
+        Evaluate_Text_Change()
 
     End Sub
 

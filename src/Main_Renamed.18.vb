@@ -474,24 +474,4 @@ eh:
 
     End Sub
 
-    ''' <summary>
-    ''' Validated fires only after the field passes validation as focus leaves it, not on each
-    ''' keystroke.
-    ''' </summary>
-    Private Sub ConvHighInt_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConvHighInt.Validated
-        Evaluate_Text_Change()
-    End Sub
-
-    Private Sub ConvLowInt_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConvLowInt.Validated
-        Evaluate_Text_Change()
-    End Sub
-
-    Private Sub CONVLowWait_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles CONVLowWait.Validated
-        Evaluate_Text_Change()
-    End Sub
-
-    Private Sub CONVHighWait_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles CONVHighWait.Validated
-        Evaluate_Text_Change()
-    End Sub
-
 End Class
