@@ -1,0 +1,81 @@
+Imports System.Reflection
+Imports System.Threading
+Imports DDC264_Evaluation
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program once, as its Main does, on a UI thread of its own, and answers the modal
+''' dialogs it opens as a user would: message boxes with the queued answer (else their first
+''' button), file dialogs with the queued file name (else Cancel). Tests run their steps on that
+''' thread through Run, where the program's default form instances live.
+''' </summary>
+Friend Module Ui
+    ''' <summary>The text of every message box shown, oldest first.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    Public ReadOnly Files As New Queue(Of String)
+
+    Private Host As Main_Renamed
+    Private ReadOnly Shown As New ManualResetEventSlim(False)
+
+    ''' <summary>The program's main window; touch it only inside Run.</summary>
+    Public ReadOnly Property Main As Main_Renamed
+        Get
+            SyncLock Messages
+                If Host Is Nothing Then Start()
+            End SyncLock
+            Return Host
+        End Get
+    End Property
+
+    Private Sub Start()
+        Dim t As New Thread(
+            Sub()
+                Dim dialogs As New System.Windows.Forms.Timer With {.Interval = 100}
+                AddHandler dialogs.Tick, AddressOf AnswerDialogs
+                dialogs.Start()
+                Host = Global.DDC264_Evaluation.My.MyProject.Forms.Main_Renamed
+                AddHandler Host.Shown, Sub() Shown.Set()
+                Main_Renamed.Main()
+            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        If Not Shown.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("The main window did not open.")
+    End Sub
+
+    Public Sub Run(ByVal Action As Action)
+        Main.Invoke(Action)
+    End Sub
+
+    Public Function Run(Of T)(ByVal Func As Func(Of T)) As T
+        Return DirectCast(Main.Invoke(Func), T)
+    End Function
+
+    ''' <summary>Clicks a control's handler as the user would and returns the messages it showed.</summary>
+    Public Function Click(ByVal Button As Button) As List(Of String)
+        Dim before = Messages.Count
+        Run(Sub() Button.PerformClick())
+        Return Messages.Skip(before).ToList()
+    End Function
+
+    Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If Not f.Modal Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                Dim buttons = f.Controls.OfType(Of Button)().ToList()
+                Dim wanted = If(Answers.Count > 0, Answers.Dequeue(), buttons.First().DialogResult)
+                buttons.First(Function(b) b.DialogResult = wanted).PerformClick()
+            ElseIf f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm" AndAlso f.Controls.OfType(Of ComboBox).Any() Then
+                If Files.Count = 0 Then
+                    f.DialogResult = DialogResult.Cancel
+                Else
+                    f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Files.Dequeue()
+                    f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                End If
+            End If
+        Next
+    End Sub
+End Module
