@@ -148,8 +148,8 @@ Partial Module DataManagement
         StrLn = StrLn & Main_Renamed.MasterClkFreq.Text & Delim
 
 
-        StrLn = StrLn & Main_Renamed.ConvLowInt.Text & Delim & Main_Renamed.ConvHighIntTime.Text & Delim
-        StrLn = StrLn & Main_Renamed.ConvHighInt.Text & Delim & Main_Renamed.ConvLowIntTime.Text & Delim
+        StrLn = StrLn & Main_Renamed.ConvLowInt.Text & Delim & Main_Renamed.ConvLowIntTime.Text & Delim
+        StrLn = StrLn & Main_Renamed.ConvHighInt.Text & Delim & Main_Renamed.ConvHighIntTime.Text & Delim
 
         ' An empty combo selection raises an error here.
         StrLn = StrLn & Main_Renamed.ConvConfigCombo.SelectedItem.ToString() & Delim
@@ -172,7 +172,7 @@ Partial Module DataManagement
         StrLn = StrLn & Main_Renamed.DCLKConfigCombo.SelectedItem.ToString() & Delim
 
         StrLn = StrLn & Main_Renamed.nDvalidIgnore.Text & Delim
-        StrLn = StrLn & Main_Renamed.nDvalidIgnore.Text & Delim
+        StrLn = StrLn & Main_Renamed.nDvalidRead.Text & Delim
         StrLn = StrLn & Main_Renamed.DclkWait.Text & Delim
 
         '================= Visible bit labels =================

@@ -260,12 +260,11 @@ Partial Module DataManagement
                 CharCount = 0
                 For i = 1 To IPLen
                     CharCount = CharCount + 1
-                    ' A field is the text before the checked character. When the line's last
-                    ' character is not a delimiter, that character is left out of the last field,
-                    ' so lines are read in full only when they end with the delimiter.
+                    ' A field is the text before a delimiter, or the rest of the line when the
+                    ' line's last character is not a delimiter.
                     tempstr = VB.Right(VB.Left(CharIP, CharCount), 1)
                     If ((tempstr = ForDialogFile) Or (i = IPLen)) Then
-                        tempstr = VB.Left(CharIP, CharCount - 1)
+                        tempstr = VB.Left(CharIP, IIf(tempstr = ForDialogFile, CharCount - 1, CharCount))
                         Select Case ColCount
                             Case 1
                                 DS_Name = tempstr
@@ -416,7 +415,7 @@ Partial Module DataManagement
                     ' Same field rule as the counting pass, but here the loop runs on and reads
                     ' all six columns. A seventh column aborts the load.
                     If ((tempstr = ForDialogFile) Or (i = IPLen)) Then
-                        tempstr = VB.Left(CharIP, CharCount - 1)
+                        tempstr = VB.Left(CharIP, IIf(tempstr = ForDialogFile, CharCount - 1, CharCount))
                         Select Case ColCount
                             Case 1
                                 DS_Name = tempstr

@@ -707,7 +707,7 @@ end_Smart_WriteVerfCFGFast_Click:
         ' the result at -1.
         EmailMsg = New System.Net.Mail.MailMessage(EmailFrom, EmailTo, EmailSubject, EmailBody)
         EmailMsg.Priority = Mail.MailPriority.High
-        SmtpMail = New System.Net.Mail.SmtpClient("smtp.lab.example")
+        SmtpMail = New System.Net.Mail.SmtpClient(If(System.Configuration.ConfigurationManager.AppSettings("SmtpHost"), "smtp.lab.example"), CInt(If(System.Configuration.ConfigurationManager.AppSettings("SmtpPort"), "25")))
         SmtpMail.Credentials = New System.Net.NetworkCredential("labnotify@smtp.lab.example", _
                                                                 "YOUR_SMTP_PASSWORD", "smtp.lab.example")
         ' SendAsync returns as soon as the send is queued, so 0 only means the message was handed

@@ -639,7 +639,7 @@ error_Renamed:
     ''' <summary>
     ''' Repeats the size check so that no row is added when FastData_Click would return at once.
     ''' </summary>
-    Public Sub TakeSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub TakeSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TakeSave.Click
 
         If CDbl(nDvalidRead.Text) * CDbl(ChannelCount.SelectedItem) >= 262144 * 2 Then
 

@@ -205,13 +205,13 @@ ErrHandler:
             PrintLine(1, "bit3text" & Spcer & Bit3Text.Text & Spcer)
         End If
         If Bit2V Then
-            PrintLine(1, "bit2text" & Spcer & Bit3Text.Text & Spcer)
+            PrintLine(1, "bit2text" & Spcer & Bit2Text.Text & Spcer)
         End If
         If Bit1V Then
-            PrintLine(1, "bit1text" & Spcer & Bit3Text.Text & Spcer)
+            PrintLine(1, "bit1text" & Spcer & Bit1Text.Text & Spcer)
         End If
         If Bit0V Then
-            PrintLine(1, "bit0text" & Spcer & Bit3Text.Text & Spcer)
+            PrintLine(1, "bit0text" & Spcer & Bit0Text.Text & Spcer)
         End If
         If ResetEveryWriteCFG.Checked Then
             PrintLine(1, "ResetEveryWriteCFG" & Spcer & "True" & Spcer)
@@ -458,6 +458,7 @@ ErrHandler:
     End Sub
 
     Private Sub OffsetVsCLKCONVSkewToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles OffsetVsCLKCONVSkewToolStripMenuItem.Click
+        My.Forms.CLKCONVSkewForm.Show()
     End Sub
 
     Public Sub NonContModeMenuItem_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles NonContModeMenuItem.Click

@@ -43,6 +43,10 @@ Friend Module Ui
         t.IsBackground = True
         t.Start()
         If Not Shown.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("The main window did not open.")
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
+                                                             Host.Invoke(Sub() Application.ExitThread())
+                                                             t.Join()
+                                                         End Sub
     End Sub
 
     Public Sub Run(ByVal Action As Action)
