@@ -20,13 +20,13 @@ Module USBmod
 	''' <summary>
 	''' A Declare without Ansi or Unicode marshals String arguments as ANSI, one byte per character.
 	''' </summary>
-	Declare Function XferDataOut Lib "USB_IO_for_VB6.dll" (ByRef Array_USBdev As Short, ByRef Array_Data As String, ByRef Array_DataLen As Integer) As Short
-    Declare Function XferDataIn Lib "USB_IO_for_VB6.dll" (ByRef Array_USBdev As Short, ByRef Array_Data As String, ByRef Array_DataLen As Integer) As Short
+	Declare Function XferDataOut Lib "USB_IO_for_VB6.dll" (ByRef Array_USBdev As Short, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)> ByRef Array_Data As String, ByRef Array_DataLen As Integer) As Short
+    Declare Function XferDataIn Lib "USB_IO_for_VB6.dll" (ByRef Array_USBdev As Short, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)> ByRef Array_Data As String, ByRef Array_DataLen As Integer) As Short
     Declare Function XferINTDataIn Lib "USB_IO_for_VB6.dll" (ByRef Array_USBdev As Short, ByRef Array_Data As Short, ByRef Array_DataLen As Integer) As Short
-	Declare Function CaptureData Lib "USB_IO_for_VB6.dll" (ByRef Array_USBdev As Short, ByRef Array_Data As Integer, ByRef Array_DataCount As Integer, ByRef String0 As String) As Integer
+	Declare Function CaptureData Lib "USB_IO_for_VB6.dll" (ByRef Array_USBdev As Short, ByRef Array_Data As Integer, ByRef Array_DataCount As Integer, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)> ByRef String0 As String) As Integer
 
     'Encryption funtions in case I ever need encryption.
-    Declare Function xorString Lib "USB_IO_for_VB6.dll" (ByRef text As String, ByRef key As String) As Integer
+    Declare Function xorString Lib "USB_IO_for_VB6.dll" (<System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)> ByRef text As String, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)> ByRef key As String) As Integer
     'Need the following for the C profiling functions:
     Declare Function FastDataCap Lib "USB_IO_for_VB6.dll" (ByRef AVGArr As Double, ByRef RMSArr As Double, ByRef P2PArr As Double, ByRef MAXArr As Double, ByRef MINArr As Double, ByVal ArrSize As Integer, ByVal Channels As Integer, ByVal nDVALIDReads As Integer) As Integer
     Declare Function FastAllDataCap Lib "USB_IO_for_VB6.dll" (ByRef AVGArr As Double, ByRef RMSArr As Double, ByRef P2PArr As Double, ByRef MAXArr As Double, ByRef MINArr As Double, ByVal ArrSize As Integer, ByVal Channels As Integer, ByVal nDVALIDReads As Integer, ByRef DataArray As Double, ByRef AllDataAorBfirst As Integer) As Integer
