@@ -869,6 +869,7 @@ SplitWordDone:
         ElseIf Card_Read = "DDC232-2 Daughter Card" Or Card_Read = "DDC232 Full Grade (revE/2322 die) Daughter Card (Internal)" _
             Or Card_Read = "DDC232 Full Grade Daughter Card (2)" Or Card_Read = "DDC264 Daughter Card (internal)" Or Card_Read = "DDC264 Daughter Card" Then
             ' Two-readback 16-bit cards compare all 16 bits against both T and B.
+            DieIDText.Text = "T" & BinStr3 & ";B" & BinStr4
             Indx = 15
             Do While Indx >= 0
                 StrS = VB.Left(VB.Right(ResultString, Indx + 1), 1)

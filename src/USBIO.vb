@@ -178,12 +178,12 @@ Friend Class USBIO
 			USBOutputList.Items.Add("USB Device " & VB6.Format(USBdev, "0"))
 			USBOutputList.Items.Add("")
 			For i = 0 To USBnumEndPoints - 1
-				USBOutputList.Items.Add("bLength " & Str(bLength(0)))
-				USBOutputList.Items.Add("bDescriptorType " & Str(bDescriptorType(0)))
-				USBOutputList.Items.Add("bEndpointAddress " & Str(bEndpointAddress(0)))
-				USBOutputList.Items.Add("bmAttributes " & Str(bmAttributes(0)))
-				USBOutputList.Items.Add("wMaxPacketSize " & Str(wMaxPacketSize(0)))
-				USBOutputList.Items.Add("bInterval " & Str(bInterval(0)))
+				USBOutputList.Items.Add("bLength " & Str(bLength(i)))
+				USBOutputList.Items.Add("bDescriptorType " & Str(bDescriptorType(i)))
+				USBOutputList.Items.Add("bEndpointAddress " & Str(bEndpointAddress(i)))
+				USBOutputList.Items.Add("bmAttributes " & Str(bmAttributes(i)))
+				USBOutputList.Items.Add("wMaxPacketSize " & Str(wMaxPacketSize(i)))
+				USBOutputList.Items.Add("bInterval " & Str(bInterval(i)))
 				USBOutputList.Items.Add("")
 			Next i
 		End If

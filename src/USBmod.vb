@@ -18,7 +18,8 @@ Module USBmod
 	Declare Function ReadEndPointDescriptors Lib "USB_IO_for_VB6.dll" (ByRef Single_Element_Array_Device_Count As Short, ByRef Array_bLength As Short, ByRef Array_bDescriptorType As Short, ByRef Array_bEndpointAddress As Integer, ByRef Array_bmAttributes As Integer, ByRef Array_wMaxPacketSize As Short, ByRef Array_bInterval As Short) As Short
     Declare Function XferINTDataOut Lib "USB_IO_for_VB6.dll" (ByRef Array_USBdev As Short, ByRef Array_Data01 As Short, ByRef Array_Data02 As Short, ByRef Array_Data03 As Short, ByRef Array_Data04 As Short) As Short
 	''' <summary>
-	''' A Declare without Ansi or Unicode marshals String arguments as ANSI, one byte per character.
+	''' The String arguments go as BSTR (a length and UTF-16 text), which Mono marshals both ways;
+	''' the device takes one character a byte.
 	''' </summary>
 	Declare Function XferDataOut Lib "USB_IO_for_VB6.dll" (ByRef Array_USBdev As Short, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)> ByRef Array_Data As String, ByRef Array_DataLen As Integer) As Short
     Declare Function XferDataIn Lib "USB_IO_for_VB6.dll" (ByRef Array_USBdev As Short, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)> ByRef Array_Data As String, ByRef Array_DataLen As Integer) As Short

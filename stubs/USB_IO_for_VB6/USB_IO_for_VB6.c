@@ -29,6 +29,7 @@ enum {
     R_CFG_HI = 0x1C,        /* converter configuration word, high/low byte */
     R_CFG_LO = 0x1D,
     R_BUFCTL = 0x1E,        /* 00 empties the IN queue; 01 latches 1C:1D into the converter */
+    R_NONCONT = 0x55,       /* 1 = non-continuous CONV mode */
     R_CONVCFG = 0x57,       /* CONV line setting; written while 1E = 01 it reads the configuration back */
     R_FW_HI = 0x5E,         /* registers 94/95: firmware version, read-only */
     R_FW_LO = 0x5F,
@@ -481,6 +482,19 @@ int32_t PassArray(int32_t n, int32_t *in, int32_t *out)
 /* WriteRegsC (indices are register addresses). Writes the enabled registers, echoes what they
  * hold, and adds the firmware version at 94/95. DUTSelect is the transfer length (264 or 232
  * bytes); every register the caller enables is written either way. Returns the count written. */
+/* Where this call's arrays hold each register: at its own index, except the DVALID count,
+ * listed high byte first at 13..15, and the non-continuous flag, listed at 55; the board holds
+ * them at 0D..0F low byte first and at 0x55, where the register dump reports them. */
+static int c_path_reg(int i)
+{
+    switch (i) {
+    case 13: return R_NDV_HI;
+    case 15: return R_NDV_LO;
+    case 55: return R_NONCONT;
+    default: return i;
+    }
+}
+
 int32_t WriteFPGARegsC(int16_t *dev, int32_t dut_select, int32_t *regs_in, int32_t *regs_out,
                        int32_t *enable)
 {
@@ -488,10 +502,10 @@ int32_t WriteFPGARegsC(int16_t *dev, int32_t dut_select, int32_t *regs_in, int32
 
     (void)dut_select;
     if (!dev_ok(dev)) return -2;
-    for (int a = 0; a < NREG; a++)
-        if (enable[a]) {
-            reg_write(a, regs_in[a]);
-            regs_out[a] = reg[a];
+    for (int i = 0; i < NREG; i++)
+        if (enable[i]) {
+            reg_write(c_path_reg(i), regs_in[i]);
+            regs_out[i] = reg[c_path_reg(i)];
             n++;
         }
     regs_out[R_FW_HI] = reg[R_FW_HI];

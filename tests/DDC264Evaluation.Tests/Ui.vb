@@ -64,6 +64,17 @@ Friend Module Ui
         Return Messages.Skip(before).ToList()
     End Function
 
+    ''' <summary>
+    ''' Calls a handler of a form by name, as its control's event would; for the controls that the
+    ''' shipped mode hides. Returns the messages it showed.
+    ''' </summary>
+    Public Function Fire(ByVal Target As Object, ByVal Handler As String) As List(Of String)
+        Dim before = Messages.Count
+        Dim m = Target.GetType().GetMethod(Handler, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
+        Run(Sub() m.Invoke(Target, New Object() {Target, EventArgs.Empty}))
+        Return Messages.Skip(before).ToList()
+    End Function
+
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If Not f.Modal Then Continue For
