@@ -5,7 +5,7 @@ Partial Public Class Instruments
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Only a return value of exactly 1 counts as ready here. Any other value, including 0, turns
+    ''' Only a return value of exactly 2 counts as ready here. Any other value, including 0, turns
     ''' the indicator red, while the other initialize handlers leave the colour alone on failure.
     ''' </summary>
     Sub Calvirel02Initialize_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Calvirel02Initialize.Click
@@ -21,7 +21,7 @@ Partial Public Class Instruments
         ' from the form.
         BoardAddr = 0
         ReturnValue = GPIBf.CalvirelInitialize(2, BoardNum, CalvirelChNum, BoardAddr)
-        If ReturnValue = 1 Then ' Test for device ready
+        If ReturnValue = 2 Then ' Test for device ready
             Calvirel02Oval.FillColor = System.Drawing.Color.Lime
         Else
             Calvirel02Oval.FillColor = System.Drawing.Color.Red
