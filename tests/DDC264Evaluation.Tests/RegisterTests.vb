@@ -1,0 +1,134 @@
+Imports DDC264_Evaluation
+
+''' <summary>The main window's board jobs: start, Refresh All, resets, register and CFG writes.</summary>
+Public Class RegisterTests
+
+    Private Shared ReadOnly Property Status As String
+        Get
+            Return Ui.Run(Function() Ui.Main.MainStatusBar.Items(1).Text)
+        End Get
+    End Property
+
+    <Fact>
+    Public Sub StartSelectsTheCardSendsItsIdAndFillsTheDerivedLabelsAndTimingPlot()
+        Ui.Run(Sub()
+                   Dim m = Ui.Main
+                   Assert.Equal("DDC264 Daughter Card", m.DaughterCardCombo.Text)
+                   Assert.NotEqual(Color.Red, m.DaughterCardSelectLabel.ForeColor)
+                   Assert.Equal("5.000 MHz", m.CLKfreq.Text)
+                   Assert.Equal("Avg: 3.125 kHz", m.ConvSampleFreq.Text)
+                   Assert.Equal("40.000 MHz", m.DCLKfreq.Text)
+                   Assert.Equal(4, m.ZGfosM.GraphPane.CurveList.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RefreshAllWritesEverythingAndEnablesFastData()
+        Assert.Empty(Ui.Click(Ui.Run(Function() Ui.Main.RefreshAllButton)))
+        Assert.Equal("Refreshed", Status)
+        Ui.Run(Sub()
+                   Assert.True(Ui.Main.FastData.Enabled)
+                   Assert.True(GlobalVars.FPGARegsOk)
+                   Assert.True(GlobalVars.DDCRegsOk)
+                   Assert.Matches("^DDC264 Evaluation v.* Firmware version: \d+$", Ui.Main.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HardResetReportsDone()
+        Ui.Click(Ui.Run(Function() Ui.Main.HardResetDDC))
+        Assert.Equal("Hard Reset of DDC Done", Status)
+    End Sub
+
+    <Fact>
+    Public Sub WriteReadsEachFieldBackAndResetsAnOutOfRangeEntry()
+        Ui.Run(Sub()
+                   Ui.Main.ConvLowInt.Text = ""
+                   Ui.Main.ConvHighInt.Text = "2000"
+               End Sub)
+        Try
+            Assert.Empty(Ui.Click(Ui.Run(Function() Ui.Main.WriteRegs)))
+            Assert.Equal("Wrote FPGA Register Data", Status)
+            Ui.Run(Sub()
+                       Dim m = Ui.Main
+                       Assert.Equal("1600", m.ConvLowInt.Text)
+                       Assert.Contains("2000", m.ToolTip1.GetToolTip(m.ConvHighInt))
+                       Assert.Contains("1024", m.ToolTip1.GetToolTip(m.nDvalidRead))
+                       Assert.NotEqual(ColorTranslator.FromOle(192), m.ConvHighInt.ForeColor)
+                   End Sub)
+        Finally
+            Ui.Run(Sub() Ui.Main.ConvHighInt.Text = "1600")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WriteCfgReadsTheToggledWordBackFromBothDies()
+        Ui.Fire(Ui.Main, "Bit4Text_Toggle")
+        Try
+            Ui.Click(Ui.Run(Function() Ui.Main.WriteVerfCFGFast))
+            Assert.Equal("Wrote Config Register Data", Status)
+            Ui.Run(Sub()
+                       Dim m = Ui.Main
+                       Assert.Equal("1", m.Bit4Text.Text)
+                       Assert.True(GlobalVars.DDCRegsOk)
+                       Assert.Matches("^T\d{4};B\d{4}$", m.DieIDText.Text)
+                       For Each bit In {m.Bit15Text, m.Bit8Text, m.Bit4Text, m.Bit0Text}
+                           Assert.Equal(Color.Black, bit.ForeColor)
+                       Next
+                       Assert.Equal("In:1" & vbLf & "T:1" & vbLf & "B:1", m.ToolTip1.GetToolTip(m.Bit4Text))
+                       Assert.Equal("In:0" & vbLf & "T:0" & vbLf & "B:0", m.ToolTip1.GetToolTip(m.Bit3Text))
+                   End Sub)
+        Finally
+            Ui.Fire(Ui.Main, "Bit4Text_Toggle")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ResetBitSetStopsWriteCfgAndRefreshAllThenLeavesFastDataDisabled()
+        Ui.Fire(Ui.Main, "Bit14Text_Toggle")
+        Try
+            Ui.Click(Ui.Run(Function() Ui.Main.WriteVerfCFGFast))
+            Assert.Equal("Error Writing/Reading Config Register", Status)
+            Ui.Click(Ui.Run(Function() Ui.Main.RefreshAllButton))
+            Ui.Run(Sub()
+                       Assert.False(GlobalVars.DDCRegsOk)
+                       Assert.False(Ui.Main.FastData.Enabled)
+                   End Sub)
+        Finally
+            Ui.Fire(Ui.Main, "Bit14Text_Toggle")
+            Ui.Click(Ui.Run(Function() Ui.Main.RefreshAllButton))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LeavingATimingFieldRecomputesTheLabelsAndFlagsShortIntegrations()
+        Ui.Run(Sub() Ui.Main.ConvLowInt.Text = "1000")
+        Try
+            Ui.Fire(Ui.Main, "ConvLowInt_Validated")
+            Ui.Run(Sub()
+                       Assert.Equal("200.000 uS", Ui.Main.ConvLowIntTime.Text)
+                       Assert.Equal("Avg: 3.846 kHz", Ui.Main.ConvSampleFreq.Text)
+                       Assert.True(Ui.Main.non_cont_label.Visible)
+                   End Sub)
+        Finally
+            Ui.Run(Sub() Ui.Main.ConvLowInt.Text = "1600")
+            Ui.Fire(Ui.Main, "ConvLowInt_Validated")
+        End Try
+        Assert.False(Ui.Run(Function() Ui.Main.non_cont_label.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub UpdatePlotRedrawsTheTimingFromTheFields()
+        Dim convEnd = Function() Ui.Run(Function() Ui.Main.ZGfosM.GraphPane.CurveList("CONV").Points(Ui.Main.ZGfosM.GraphPane.CurveList("CONV").Points.Count - 1).X)
+        Dim before = convEnd()
+        Ui.Run(Sub() Ui.Main.ConvHighInt.Text = "3200")
+        Try
+            Ui.Click(Ui.Run(Function() Ui.Main.PlotFPGASignalsMain))
+            Assert.True(convEnd() > before)
+            Assert.Equal(4, Ui.Run(Function() Ui.Main.ZGfosM.GraphPane.CurveList.Count))
+        Finally
+            Ui.Run(Sub() Ui.Main.ConvHighInt.Text = "1600")
+            Ui.Click(Ui.Run(Function() Ui.Main.PlotFPGASignalsMain))
+        End Try
+    End Sub
+End Class
