@@ -43,8 +43,8 @@ Friend Class VoltBoxForm
 
             If CancelTest.Enabled = False Then GoTo CancelledExit
 
-            CDvColorOpen.Filter = "Voltage Input File (*.txt)|*.txt|All Files(*.*)|*.*|" 'Filterindex 1
-            CDvColorSave.Filter = "Voltage Input File (*.txt)|*.txt|All Files(*.*)|*.*|" 'Filterindex 1
+            CDvColorOpen.Filter = "Voltage Input File (*.txt)|*.txt|All Files(*.*)|*.*" 'Filterindex 1
+            CDvColorSave.Filter = "Voltage Input File (*.txt)|*.txt|All Files(*.*)|*.*" 'Filterindex 1
             CDvColorOpen.FilterIndex = 1
             CDvColorSave.FilterIndex = 1
 
@@ -116,8 +116,8 @@ Friend Class VoltBoxForm
 
             Dim Delim As String = Chr(9)
 
-            CDvColorOpen.Filter = "Output Data File (*.tab)|*.tab|All Files(*.*)|*.*|" 'Filterindex 1
-            CDvColorSave.Filter = "Output Data File (*.tab)|*.tab|All Files(*.*)|*.*|" 'Filterindex 1
+            CDvColorOpen.Filter = "Output Data File (*.tab)|*.tab|All Files(*.*)|*.*" 'Filterindex 1
+            CDvColorSave.Filter = "Output Data File (*.tab)|*.tab|All Files(*.*)|*.*" 'Filterindex 1
             CDvColorOpen.FilterIndex = 1
             CDvColorSave.FilterIndex = 1
 
