@@ -14,7 +14,7 @@ Namespace GpibSimulation
         ''' The meter's input is wired to the output of the source at this address on its own
         ''' board: Calvirel #1 at its default address.
         ''' </summary>
-        Public Shared MeterInputAddress As Integer = 20
+        Public Const MeterInputAddress As Integer = 20
 
         Private Shared ReadOnly Instruments As New Dictionary(Of Integer, Instrument)
 
@@ -41,13 +41,6 @@ Namespace GpibSimulation
             End SyncLock
         End Function
 
-        ''' <summary>Forgets every instrument, as if the bench had been switched off and on.</summary>
-        Public Shared Sub Reset()
-            SyncLock Instruments
-                Instruments.Clear()
-            End SyncLock
-        End Sub
-
     End Class
 
     ''' <summary>One output of a triple supply: its set voltage, within Low to High, and current limit.</summary>
@@ -65,9 +58,8 @@ Namespace GpibSimulation
     ''' One instrument on the bus. It understands the commands of every instrument the program
     ''' drives (Calvirel source, HP3458A meter, HPE3631A supply, HP33120A generator, Datron
     ''' voltbox), keeps what it is told and answers queries from that. A query's reply waits until
-    ''' it is read or the next command. A command it does not know is taken off the bus like any
-    ''' other, changes nothing and is queued as an error for SYST:ERR?; an out-of-range supply
-    ''' setting too.
+    ''' it is read or the next command. A command it does not know, or an out-of-range supply
+    ''' setting, is taken off the bus like any other and changes nothing.
     ''' </summary>
     Public Class Instrument
         Public ReadOnly Board, Address As Integer
@@ -94,7 +86,6 @@ Namespace GpibSimulation
         Public VoltboxFunction, VoltboxRange, VoltboxOutput As Integer
         Public VoltboxVolts As Double
 
-        Public ReadOnly Errors As New Queue(Of String)
         Private Reply As String
         Private Found As Match
 
@@ -145,10 +136,6 @@ Namespace GpibSimulation
                 If Found.Groups(1).Value = "O" Then VoltboxOutput = Arg(2)
             ElseIf Fits(c, "M(-?[\d.]+)=") Then
                 VoltboxVolts = Arg(1)
-            ElseIf c = "SYST:ERR?" Then
-                Reply = If(Errors.Count > 0, Errors.Dequeue(), "+0,""No error""") & vbCrLf
-            Else
-                Errors.Enqueue("-113,""Undefined header: " & data & """")
             End If
         End Sub
 
@@ -181,9 +168,7 @@ Namespace GpibSimulation
         End Sub
 
         Private Sub Apply(ByVal rail As Rail, ByVal volts As Double, ByVal amps As Double)
-            If volts < rail.Low Or volts > rail.High Or amps < 0 Or amps > 5 Then
-                Errors.Enqueue("-222,""Data out of range""")
-            Else
+            If volts >= rail.Low And volts <= rail.High And amps >= 0 And amps <= 5 Then
                 rail.Volts = volts
                 rail.AmpsLimit = amps
             End If
