@@ -479,9 +479,6 @@ int32_t PassArray(int32_t n, int32_t *in, int32_t *out)
     return 0;
 }
 
-/* WriteRegsC (indices are register addresses). Writes the enabled registers, echoes what they
- * hold, and adds the firmware version at 94/95. DUTSelect is the transfer length (264 or 232
- * bytes); every register the caller enables is written either way. Returns the count written. */
 /* Where this call's arrays hold each register: at its own index, except the DVALID count,
  * listed high byte first at 13..15, and the non-continuous flag, listed at 55; the board holds
  * them at 0D..0F low byte first and at 0x55, where the register dump reports them. */
@@ -495,6 +492,9 @@ static int c_path_reg(int i)
     }
 }
 
+/* WriteRegsC (indices as c_path_reg maps them). Writes the enabled registers, echoes what they
+ * hold, and adds the firmware version at 94/95. DUTSelect is the transfer length (264 or 232
+ * bytes); every register the caller enables is written either way. Returns the count written. */
 int32_t WriteFPGARegsC(int16_t *dev, int32_t dut_select, int32_t *regs_in, int32_t *regs_out,
                        int32_t *enable)
 {
