@@ -42,6 +42,9 @@ Namespace Microsoft.VisualBasic.PowerPacks
         End Sub
 
         Friend MustOverride Sub Paint(ByVal g As Graphics)
+
+        ''' <summary>Moves and sizes the shape with its container when the form scales to its font.</summary>
+        Friend MustOverride Sub Scale(ByVal Factor As SizeF)
     End Class
 
     Public Class LineShape
@@ -120,6 +123,13 @@ Namespace Microsoft.VisualBasic.PowerPacks
                 g.DrawLine(p, X1Value, Y1Value, X2Value, Y2Value)
             End Using
         End Sub
+
+        Friend Overrides Sub Scale(ByVal Factor As SizeF)
+            X1 = CInt(X1Value * Factor.Width)
+            X2 = CInt(X2Value * Factor.Width)
+            Y1 = CInt(Y1Value * Factor.Height)
+            Y2 = CInt(Y2Value * Factor.Height)
+        End Sub
     End Class
 
     Public Class OvalShape
@@ -174,6 +184,11 @@ Namespace Microsoft.VisualBasic.PowerPacks
             End If
             g.DrawEllipse(SystemPens.WindowText, r)
         End Sub
+
+        Friend Overrides Sub Scale(ByVal Factor As SizeF)
+            Location = New Point(CInt(LocationValue.X * Factor.Width), CInt(LocationValue.Y * Factor.Height))
+            Size = New Size(CInt(SizeValue.Width * Factor.Width), CInt(SizeValue.Height * Factor.Height))
+        End Sub
     End Class
 
     ''' <summary>The shapes of a ShapeContainer; adding one repaints the container.</summary>
@@ -198,7 +213,10 @@ Namespace Microsoft.VisualBasic.PowerPacks
         End Sub
     End Class
 
-    ''' <summary>A transparent control that paints its shapes in the order they were added.</summary>
+    ''' <summary>
+    ''' A transparent control that fills its parent and paints its shapes in the order they were
+    ''' added; the shapes scale with it.
+    ''' </summary>
     Public Class ShapeContainer
         Inherits Control
         Private ReadOnly ShapesValue As ShapeCollection
@@ -207,6 +225,14 @@ Namespace Microsoft.VisualBasic.PowerPacks
             ShapesValue = New ShapeCollection(Me)
             SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer, True)
             BackColor = Color.Transparent
+            Dock = DockStyle.Fill
+        End Sub
+
+        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            For Each s As Shape In ShapesValue
+                s.Scale(factor)
+            Next
         End Sub
 
         Public ReadOnly Property Shapes As ShapeCollection
