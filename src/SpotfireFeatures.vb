@@ -23,7 +23,7 @@ Public Class SpotfireFeatures
     ''' The three lists are parallel, so each Add puts one entry in each list to keep indexes
     ''' aligned.
     ''' </summary>
-    Private Sub AddRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddRow.Click
         TitleBox.Items.Add(TitleText.Text)
         TitleText.Text = ""
 
@@ -43,7 +43,7 @@ Public Class SpotfireFeatures
     ''' <summary>
     ''' The TitleBox index is used for all three lists, which holds only while they stay aligned.
     ''' </summary>
-    Private Sub RemoveRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RemoveRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveRow.Click
         Dim iToRemove As Integer = TitleBox.SelectedIndex
 
         If iToRemove < 0 Then
