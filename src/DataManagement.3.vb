@@ -155,8 +155,8 @@ Partial Module DataManagement
         StrLn = StrLn & Main_Renamed.ConvConfigCombo.SelectedItem.ToString() & Delim
         StrLn = StrLn & Main_Renamed.ConvSampleFreq.Text & Delim
 
-        StrLn = StrLn & Main_Renamed.ClkCfgHigh.Text & Delim
-        StrLn = StrLn & Main_Renamed.ClkCfgLow.Text & Delim
+        StrLn = StrLn & Main_Renamed.ClkCountHigh.Text & Delim
+        StrLn = StrLn & Main_Renamed.ClkCountLow.Text & Delim
         StrLn = StrLn & Main_Renamed.CLKfreq.Text & Delim
         StrLn = StrLn & Main_Renamed.CLKduty.Text & Delim
 
