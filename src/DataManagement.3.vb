@@ -77,7 +77,7 @@ Partial Module DataManagement
             StrLn = StrLn & "DCLK Low" & Delim
             StrLn = StrLn & "DCLK Freq" & Delim
             StrLn = StrLn & "DCLK Duty" & Delim
-            StrLn = StrLn & "CLK Cfg" & Delim
+            StrLn = StrLn & "DCLK Cfg" & Delim
             StrLn = StrLn & "/DVALID ignore" & Delim
             StrLn = StrLn & "/DVALID read" & Delim
             StrLn = StrLn & "DCLK Wait" & Delim
