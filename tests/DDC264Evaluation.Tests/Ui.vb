@@ -75,6 +75,24 @@ Friend Module Ui
         Return Messages.Skip(before).ToList()
     End Function
 
+    ''' <summary>
+    ''' The colour on the screen at a point of a control, once its form is raised and repainted:
+    ''' what the user sees there, other controls in front included.
+    ''' </summary>
+    Public Function Seen(ByVal Target As Control, ByVal At As Point) As Color
+        Return Run(Function()
+                       Target.FindForm().BringToFront()
+                       Target.FindForm().Refresh()
+                       Application.DoEvents()
+                       Using b As New Bitmap(1, 1)
+                           Using g = Graphics.FromImage(b)
+                               g.CopyFromScreen(Target.PointToScreen(At), Point.Empty, New Size(1, 1))
+                           End Using
+                           Return b.GetPixel(0, 0)
+                       End Using
+                   End Function)
+    End Function
+
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If Not f.Modal Then Continue For
