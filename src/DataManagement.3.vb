@@ -77,7 +77,7 @@ Partial Module DataManagement
             StrLn = StrLn & "DCLK Low" & Delim
             StrLn = StrLn & "DCLK Freq" & Delim
             StrLn = StrLn & "DCLK Duty" & Delim
-            StrLn = StrLn & "CLK Cfg" & Delim
+            StrLn = StrLn & "DCLK Cfg" & Delim
             StrLn = StrLn & "/DVALID ignore" & Delim
             StrLn = StrLn & "/DVALID read" & Delim
             StrLn = StrLn & "DCLK Wait" & Delim
@@ -155,8 +155,8 @@ Partial Module DataManagement
         StrLn = StrLn & Main_Renamed.ConvConfigCombo.SelectedItem.ToString() & Delim
         StrLn = StrLn & Main_Renamed.ConvSampleFreq.Text & Delim
 
-        StrLn = StrLn & Main_Renamed.ClkCfgHigh.Text & Delim
-        StrLn = StrLn & Main_Renamed.ClkCfgLow.Text & Delim
+        StrLn = StrLn & Main_Renamed.ClkCountHigh.Text & Delim
+        StrLn = StrLn & Main_Renamed.ClkCountLow.Text & Delim
         StrLn = StrLn & Main_Renamed.CLKfreq.Text & Delim
         StrLn = StrLn & Main_Renamed.CLKduty.Text & Delim
 
