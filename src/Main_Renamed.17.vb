@@ -138,9 +138,10 @@ Partial Friend Class Main_Renamed
         Case System.Windows.Forms.DialogResult.OK, System.Windows.Forms.DialogResult.Yes
             If Len(SaveFileDialog1.FileName) >= 1 Then
                 Dim Ind As Integer
-                ' Ind counts characters from the right until it reaches the last backslash.
+                ' Ind counts characters from the right until it reaches the last directory separator
+                ' (a backslash on Windows).
                 For Ind = 1 To Len(SaveFileDialog1.FileName)
-                    If Strings.Left(Strings.Right(SaveFileDialog1.FileName, Ind), 1) = "\" Then Exit For
+                    If Strings.Left(Strings.Right(SaveFileDialog1.FileName, Ind), 1) = IO.Path.DirectorySeparatorChar Then Exit For
                 Next Ind
                 ' Keeps everything up to and including the last backslash. For example,
                 ' "C:\Data\SelectThis.Dir" has length 22 and the backslash is at Ind 15, so
