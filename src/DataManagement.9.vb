@@ -508,6 +508,7 @@ ExitFunctionWithOutSettingName:
             Main_Renamed.ProgressBar1.Value = Main_Renamed.ProgressBar1.Maximum
         End If
         System.Windows.Forms.Application.DoEvents()
+        GraphableData = True
         xFunctionReturn.ErrCode = 0
         xFunctionReturn.ErrMessage = "Completed Successfully."
         xFunctionReturn.FunctionName = "TakeDataFast"
