@@ -75,6 +75,20 @@ Friend Module Ui
         Return Messages.Skip(before).ToList()
     End Function
 
+    ''' <summary>
+    ''' Mono's file dialog draws thumbnails of the images in its folder on a thread that keeps a
+    ''' lock while it waits for the UI thread, and closing the dialog takes that lock: closing it
+    ''' from this timer meanwhile deadlocks. So the thumbnails are stopped from another thread
+    ''' first, and the dialog is answered on a later tick.
+    ''' </summary>
+    Private Function ThumbnailsStopped(ByVal Dialog As Form) As Boolean
+        Dim view = Dialog.Controls.Cast(Of Control).FirstOrDefault(Function(c) c.GetType().Name = "MWFFileView")
+        Dim maker = view?.GetType().GetField("thumbCreator", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(view)
+        If maker Is Nothing OrElse CBool(maker.GetType().GetField("stopped", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(maker)) Then Return True
+        ThreadPool.QueueUserWorkItem(Sub(state) maker.GetType().GetMethod("Stop").Invoke(maker, Nothing))
+        Return False
+    End Function
+
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If Not f.Modal Then Continue For
@@ -84,6 +98,7 @@ Friend Module Ui
                 Dim wanted = If(Answers.Count > 0, Answers.Dequeue(), buttons.First().DialogResult)
                 buttons.First(Function(b) b.DialogResult = wanted).PerformClick()
             ElseIf f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm" AndAlso f.Controls.OfType(Of ComboBox).Any() Then
+                If Not ThumbnailsStopped(f) Then Continue For
                 If Files.Count = 0 Then
                     f.DialogResult = DialogResult.Cancel
                 Else
