@@ -264,8 +264,8 @@ Partial Friend Class Main_Renamed
         ' Real part is the windowed sample and imaginary part is zero. Results are read back from
         ' FFTY after the call.
         For i = 0 To samples - 1
-            FFTY(i).X = ddcData(findex).Ydat(i) * window(i)
-            FFTY(i).Y = 0
+            FFTY(i + 1).X = ddcData(findex).Ydat(i) * window(i)
+            FFTY(i + 1).Y = 0
         Next i
 
         FFT(FFTY, samples)
@@ -286,9 +286,9 @@ Partial Friend Class Main_Renamed
         overall = 1 / (m2 + m1)
         logarg = overall / samples
 
-        ' Bin 0 is plotted from FFTY(1) with scale 0.2 / samples. The other points use FFTY(i + 1)
-        ' with 1 / (2.5 * samples), so plotted point i shows bin i + 1. Values are 20 * log10 of
-        ' the magnitude, which gives relative dB.
+        ' FFT works on FFTY(1) to FFTY(samples) and puts bin k in FFTY(k + 1). Bin 0 is plotted
+        ' with scale 0.2 / samples, the others with 1 / (2.5 * samples), so plotted point i shows
+        ' bin i. Values are 20 * log10 of the magnitude, which gives relative dB.
         origy(0) = 20 * ProMathLib.log10(0.2 * Math.Pow((Math.Pow(FFTY(1).X, 2) + Math.Pow(FFTY(1).Y, 2)), 0.5) / samples)
         frequency(0) = 0
 
