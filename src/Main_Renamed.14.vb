@@ -298,7 +298,7 @@ Partial Friend Class Main_Renamed
             myLabels(i) = Format(i * logarg, "0.0")
         Next i
 
-        For pointIndex = 0 To samples - 1
+        For pointIndex = 0 To samples / 2 - 1
             plotdata.Add(frequency(pointIndex), origy(pointIndex))
         Next
 
