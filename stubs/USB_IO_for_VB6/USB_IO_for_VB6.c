@@ -26,6 +26,7 @@ enum {
     R_NDV_HI = 0x0F,
     R_START = 0x10,         /* non-zero starts a capture; reads 3 once it is complete */
     R_RESETN = 0x15,        /* converter reset, active low */
+    R_HWTRIG = 0x16,        /* 1: a capture waits for the external trigger, which this bench never gives */
     R_CFG_HI = 0x1C,        /* converter configuration word, high/low byte */
     R_CFG_LO = 0x1D,
     R_BUFCTL = 0x1E,        /* 00 empties the IN queue; 01 latches 1C:1D into the converter */
@@ -190,7 +191,7 @@ static void reg_write(int a, int v)
     reg[a] = (uint8_t)v;
     switch (a) {
     case R_START:   /* the capture is complete at once; TakeAVGData polls for the 3 */
-        if (v) {
+        if (v && !reg[R_HWTRIG]) {
             stream = last = cap_from_regs();
             stream_next = 0;
             reg[a] = 3;

@@ -82,6 +82,28 @@ Public Class HiddenControlTests
     End Sub
 
     <Fact>
+    Public Sub CancelStopsATakeDataRunWaitingForTheHardwareTrigger()
+        Ui.Run(Sub() Ui.Main.HardwareTriggerCombo.SelectedIndex = 1)
+        Dim user = Ui.Run(Function()
+                              Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+                              AddHandler t.Tick, Sub() If Ui.Main.CancelRead.Enabled Then Ui.Main.CancelRead.PerformClick()
+                              t.Start()
+                              Return t
+                          End Function)
+        Try
+            Ui.Click(Ui.Run(Function() Ui.Main.RefreshAllButton))
+            Assert.Equal({"DataManagement.Takedata(): Cancelled read"}, Ui.Fire(Ui.Main, "TakeAndPlotDataButton_Click"))
+            Assert.Equal("Error Taking Data.", Status)
+        Finally
+            Ui.Run(Sub()
+                       user.Dispose()
+                       Ui.Main.HardwareTriggerCombo.SelectedIndex = 0
+                   End Sub)
+            Ui.Click(Ui.Run(Function() Ui.Main.RefreshAllButton))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AvgDataAveragesEachChannelFromTheBoardsSums()
         Ui.Run(Sub() Ui.Main.ChannelCount.SelectedIndex = 6)
         Try
