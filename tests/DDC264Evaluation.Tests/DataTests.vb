@@ -33,18 +33,12 @@ End Module
 ''' <summary>The main window's data jobs: Fast Data, scale options, saving and loading data, About.</summary>
 Public Class DataTests
 
-    Private Shared ReadOnly Property Status As String
-        Get
-            Return Ui.Run(Function() Ui.Main.MainStatusBar.Items(1).Text)
-        End Get
-    End Property
-
     <Fact>
     Public Sub FastDataListsEachChannelsAverageRmsAndP2pAndPlotsItsCandle()
         Ui.Run(Sub() Ui.Main._ScaleOption_0.Checked = True)
         Try
             Captured.Take()
-            Assert.Equal("Done taking data", Status)
+            Assert.Equal("Done taking data", Ui.Status)
             Ui.Run(Sub()
                        Dim rows = Captured.SummaryRows()
                        Dim candles = DirectCast(Ui.Main.zg1.GraphPane.CurveList.Single(), ZedGraph.JapaneseCandleStickItem)
@@ -85,7 +79,7 @@ Public Class DataTests
         Ui.Run(Sub() Ui.Main.nDvalidRead.Text = CStr(524288 \ CInt(Ui.Main.ChannelCount.Text)))
         Try
             Ui.Click(Ui.Run(Function() Ui.Main.FastData))
-            Assert.Equal("Taking Data...", Status)
+            Assert.Equal("Taking Data...", Ui.Status)
             Assert.Same(before, Ui.Run(Function() DataManagement.ddcData(0).Ydat))
         Finally
             Ui.Run(Sub() Ui.Main.nDvalidRead.Text = reads)
@@ -106,13 +100,13 @@ Public Class DataTests
             Dim summary = shown()
             Ui.Files.Enqueue(file)
             Ui.Fire(Ui.Main, "DataSave_Click")
-            Assert.Equal("Data Saved.", Status)
+            Assert.Equal("Data Saved.", Ui.Status)
             Dim lines = IO.File.ReadAllLines(file)
             Assert.Equal(Ui.Run(Function() Enumerable.Range(0, CInt(DataManagement.NumDataSets)).Sum(Function(i) Captured.Samples(i).Length)), lines.Length)
             Assert.All(lines, Sub(l) Assert.Matches("^\d+[AB],0\.0{9},\d+\.0{9},\d,4\.096000000,20$", l))
             Ui.Files.Enqueue(file)
             Assert.Empty(Ui.Fire(Ui.Main, "DataLoad_Click"))
-            Assert.Equal("Data Loaded.", Status)
+            Assert.Equal("Data Loaded.", Ui.Status)
             Assert.Equal(sets, held())
             Assert.Equal(summary, shown())
         Finally
@@ -134,7 +128,7 @@ Public Class DataTests
             Assert.StartsWith("Error opening file: Error 53: File not found", Ui.Fire(Ui.Main, "DataLoad_Click").Single())
             Ui.Files.Enqueue(file)
             Assert.Empty(Ui.Fire(Ui.Main, "DataSave_Click"))
-            Assert.Equal("Error saving non-existent data", Status)
+            Assert.Equal("Error saving non-existent data", Ui.Status)
             Assert.False(IO.File.Exists(file))
         Finally
             Ui.Run(Sub()

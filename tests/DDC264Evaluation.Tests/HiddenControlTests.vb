@@ -8,12 +8,6 @@ Imports DDC264_Evaluation
 ''' </summary>
 Public Class HiddenControlTests
 
-    Private Shared ReadOnly Property Status As String
-        Get
-            Return Ui.Run(Function() Ui.Main.MainStatusBar.Items(1).Text)
-        End Get
-    End Property
-
     ''' <summary>Raises a hidden control's Click event, through the handler joined to it.</summary>
     Private Shared Function Press(ByVal Control As Control) As List(Of String)
         Dim before = Ui.Messages.Count
@@ -56,7 +50,7 @@ Public Class HiddenControlTests
         Ui.Click(Ui.Run(Function() Ui.Main.FastData))
         Dim fast = Averages()
         Assert.Empty(Ui.Fire(Ui.Main, "TakeAndPlotDataButton_Click"))
-        Assert.Equal("Done Taking Data.", Status)
+        Assert.Equal("Done Taking Data.", Ui.Status)
         Dim taken = Averages()
         Assert.Equal(512, taken.Length)
         For k = 0 To taken.Length - 1
@@ -93,7 +87,7 @@ Public Class HiddenControlTests
         Try
             Ui.Click(Ui.Run(Function() Ui.Main.RefreshAllButton))
             Assert.Equal({"DataManagement.Takedata(): Cancelled read"}, Ui.Fire(Ui.Main, "TakeAndPlotDataButton_Click"))
-            Assert.Equal("Error Taking Data.", Status)
+            Assert.Equal("Error Taking Data.", Ui.Status)
         Finally
             Ui.Run(Sub()
                        user.Dispose()
@@ -111,7 +105,7 @@ Public Class HiddenControlTests
             Ui.Click(Ui.Run(Function() Ui.Main.FastData))
             Dim fast = Averages()
             Assert.Empty(Ui.Fire(Ui.Main, "AverageOnlyTakeDataButton_Click"))
-            Assert.Equal("Done Taking Data.", Status)
+            Assert.Equal("Done Taking Data.", Ui.Status)
             Dim averaged = Averages()
             Assert.Equal(128, averaged.Length)
             For k = 0 To averaged.Length - 1
@@ -194,7 +188,7 @@ Public Class HiddenControlTests
         Ui.Run(Sub() Ui.Main.ConvLowInt.Text = "2000")
         Try
             Press(Ui.Run(Function() Ui.Main.WriteRegsGoNonCont))
-            Assert.Equal("Wrote FPGA Register Data", Status)
+            Assert.Equal("Wrote FPGA Register Data", Ui.Status)
             Ui.Run(Sub()
                        Dim m = Ui.Main
                        Assert.Equal("Non-Cont", m.NonContSel.Text)
@@ -218,10 +212,10 @@ Public Class HiddenControlTests
         Press(Ui.Run(Function() Ui.Main.ResetCONV))
         Assert.Equal(1, Registers()(&H56))
         Press(Ui.Run(Function() Ui.Main.CloseRelay))
-        Assert.Equal("Relay Set", Status)
+        Assert.Equal("Relay Set", Ui.Status)
         Assert.Equal(1, Registers()(&HEA))
         Press(Ui.Run(Function() Ui.Main.OpenRelay))
-        Assert.Equal("Relay Reset", Status)
+        Assert.Equal("Relay Reset", Ui.Status)
         Assert.Equal(0, Registers()(&HEA))
     End Sub
 
@@ -249,7 +243,7 @@ Public Class HiddenControlTests
             Ui.Run(Sub() Ui.Main.UsingMultipleMotherboards.CheckState = CheckState.Checked)
             Ui.Run(Sub() Assert.True(Ui.Main.ScanForMotherboards.Enabled AndAlso Ui.Main.MotherboardCombo.Enabled))
             Press(Ui.Run(Function() Ui.Main.ScanForMotherboards))
-            Assert.Equal(" 1 USB devices detected", Status)
+            Assert.Equal(" 1 USB devices detected", Ui.Status)
             Ui.Run(Sub()
                        Assert.Equal({"0"}, Ui.Main.MotherboardCombo.Items.Cast(Of String)())
                        Assert.Equal(0, Ui.Main.MotherboardCombo.SelectedIndex)
@@ -299,7 +293,7 @@ Public Class HiddenControlTests
         Try
             Ui.Files.Enqueue(file)
             Assert.Empty(Ui.Fire(Ui.Main, "SaveSetupAsToolStripMenuItem_Click"))
-            Assert.Equal("Setup Saved.", Status)
+            Assert.Equal("Setup Saved.", Ui.Status)
             Dim lines = IO.File.ReadAllLines(file)
             Assert.Equal({"bit3text,1,", "bit2text,0,", "bit1text,1,", "bit0text,0,"}, lines.Where(Function(l) l Like "bit[0-3]text,*"))
         Finally

@@ -3,12 +3,6 @@ Imports DDC264_Evaluation
 ''' <summary>The main window's board jobs: start, Refresh All, resets, register and CFG writes.</summary>
 Public Class RegisterTests
 
-    Private Shared ReadOnly Property Status As String
-        Get
-            Return Ui.Run(Function() Ui.Main.MainStatusBar.Items(1).Text)
-        End Get
-    End Property
-
     <Fact>
     Public Sub StartSelectsTheCardSendsItsIdAndFillsTheDerivedLabelsAndTimingPlot()
         Ui.Run(Sub()
@@ -25,7 +19,7 @@ Public Class RegisterTests
     <Fact>
     Public Sub RefreshAllWritesEverythingAndEnablesFastData()
         Assert.Empty(Ui.Click(Ui.Run(Function() Ui.Main.RefreshAllButton)))
-        Assert.Equal("Refreshed", Status)
+        Assert.Equal("Refreshed", Ui.Status)
         Ui.Run(Sub()
                    Assert.True(Ui.Main.FastData.Enabled)
                    Assert.True(GlobalVars.FPGARegsOk)
@@ -37,7 +31,7 @@ Public Class RegisterTests
     <Fact>
     Public Sub HardResetReportsDone()
         Ui.Click(Ui.Run(Function() Ui.Main.HardResetDDC))
-        Assert.Equal("Hard Reset of DDC Done", Status)
+        Assert.Equal("Hard Reset of DDC Done", Ui.Status)
     End Sub
 
     <Fact>
@@ -48,7 +42,7 @@ Public Class RegisterTests
                End Sub)
         Try
             Assert.Empty(Ui.Click(Ui.Run(Function() Ui.Main.WriteRegs)))
-            Assert.Equal("Wrote FPGA Register Data", Status)
+            Assert.Equal("Wrote FPGA Register Data", Ui.Status)
             Ui.Run(Sub()
                        Dim m = Ui.Main
                        Assert.Equal("1600", m.ConvLowInt.Text)
@@ -66,7 +60,7 @@ Public Class RegisterTests
         Ui.Fire(Ui.Main, "Bit4Text_Toggle")
         Try
             Ui.Click(Ui.Run(Function() Ui.Main.WriteVerfCFGFast))
-            Assert.Equal("Wrote Config Register Data", Status)
+            Assert.Equal("Wrote Config Register Data", Ui.Status)
             Ui.Run(Sub()
                        Dim m = Ui.Main
                        Assert.Equal("1", m.Bit4Text.Text)
@@ -88,7 +82,7 @@ Public Class RegisterTests
         Ui.Fire(Ui.Main, "Bit14Text_Toggle")
         Try
             Ui.Click(Ui.Run(Function() Ui.Main.WriteVerfCFGFast))
-            Assert.Equal("Error Writing/Reading Config Register", Status)
+            Assert.Equal("Error Writing/Reading Config Register", Ui.Status)
             Ui.Click(Ui.Run(Function() Ui.Main.RefreshAllButton))
             Ui.Run(Sub()
                        Assert.False(GlobalVars.DDCRegsOk)

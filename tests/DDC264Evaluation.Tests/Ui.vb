@@ -49,6 +49,13 @@ Friend Module Ui
                                                          End Sub
     End Sub
 
+    ''' <summary>The main window's status text.</summary>
+    Public ReadOnly Property Status As String
+        Get
+            Return Run(Function() Main.MainStatusBar.Items(1).Text)
+        End Get
+    End Property
+
     Public Sub Run(ByVal Action As Action)
         Main.Invoke(Action)
     End Sub
