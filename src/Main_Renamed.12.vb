@@ -194,16 +194,15 @@ Partial Friend Class Main_Renamed
                     ChrCnt = 0
                     CommaPos1 = 1
                     Do While True
-                        ' Commas are counted from the first character. That character must be a
-                        ' comma; otherwise ChrCnt is still 0 after the first pass and the handler
-                        ' jumps to the error exit. The loop stops with CommaPos2 on the 55th comma
-                        ' and CommaPos1 on the 56th.
+                        ' Commas are counted from the first character; a scan that reaches
+                        ' position 32765 without the 56th jumps to the error exit. The loop stops
+                        ' with CommaPos2 on the 55th comma and CommaPos1 on the 56th.
                         If VB.Right(VB.Left(InputString, CommaPos1), 1) = "," Then
                             ChrCnt = ChrCnt + 1
                         End If
                         If ChrCnt = 55 Then CommaPos2 = CommaPos1
                         If ChrCnt = 56 Then Exit Do
-                        Select Case ChrCnt
+                        Select Case CommaPos1
                             Case 0
                                 GoTo WriteConfigError
                             Case 32765
@@ -243,7 +242,7 @@ Partial Friend Class Main_Renamed
                         End If
                         If ChrCnt = 55 Then CommaPos2 = CommaPos1
                         If ChrCnt = 56 Then Exit Do
-                        Select Case ChrCnt
+                        Select Case CommaPos1
                             Case 0
                                 GoTo WriteConfigError
                             Case 32765
@@ -296,7 +295,7 @@ Partial Friend Class Main_Renamed
                         End If
                         If ChrCnt = 55 Then CommaPos2 = CommaPos1
                         If ChrCnt = 56 Then Exit Do
-                        Select Case ChrCnt
+                        Select Case CommaPos1
                             Case 0
                                 GoTo WriteConfigError
                             Case 32765

@@ -25,8 +25,12 @@ enum {
     R_NDV_MID = 0x0E,
     R_NDV_HI = 0x0F,
     R_START = 0x10,         /* non-zero starts a capture; reads 3 once it is complete */
+    R_SER_CLK = 0x11,       /* serial configuration write: a 01->00 pulse shifts in bit 0 of 12 */
+    R_SER_DATA = 0x12,
     R_RESETN = 0x15,        /* converter reset, active low */
     R_HWTRIG = 0x16,        /* 1: a capture waits for the external trigger, which this bench never gives */
+    R_SER_READ = 0x1A,      /* 01: serial read-back from position 0; any write ends a write sequence */
+    R_SER_STEP = 0x1B,      /* a 01->00 pulse steps the read-back; bit 1 of its value in a dump is the output */
     R_CFG_HI = 0x1C,        /* converter configuration word, high/low byte */
     R_CFG_LO = 0x1D,
     R_BUFCTL = 0x1E,        /* 00 empties the IN queue; 01 latches 1C:1D into the converter */
@@ -58,6 +62,8 @@ static int fifo_head, fifo_len;
 static Capture stream;              /* capture still being sent, after the explicit values */
 static long long stream_next;       /* next value of it, 4 per word */
 static Capture last;                /* last capture started, for the sums */
+static uint8_t ser_bits[64];        /* bits of the last serial write, in the order written */
+static int ser_n, ser_new = 1, ser_pos;
 
 static uint32_t mix(uint32_t x)
 {
@@ -181,15 +187,44 @@ static void put_sums(void)
     }
 }
 
+/* ---- serial configuration path (WriteVerfCFG_Click) ---- */
+
+/* Both dies take the same bits; the read-back chain gives the top die's bits from position 0
+ * and the bottom die's from position 320 (300 on the TM chain, more than 12 bits written);
+ * every other position reads 0. */
+static int ser_out(void)
+{
+    int p = ser_pos, bottom = ser_n > 12 ? 300 : 320;
+
+    if (p >= bottom) p -= bottom;
+    return p < ser_n ? ser_bits[p] : 0;
+}
+
 /* ---- registers ---- */
 
 static void reg_write(int a, int v)
 {
+    int old;
+
     a &= 0xFF;
     v &= 0xFF;
     if (a == R_NOOP || a == R_FW_HI || a == R_FW_LO) return;
+    old = reg[a];
     reg[a] = (uint8_t)v;
     switch (a) {
+    case R_SER_CLK:
+        if (old == 1 && v == 0) {
+            if (ser_new) ser_n = ser_new = 0;
+            if (ser_n < 64) ser_bits[ser_n++] = reg[R_SER_DATA] & 1;
+        }
+        break;
+    case R_SER_READ:
+        ser_new = 1;
+        ser_pos = 0;
+        break;
+    case R_SER_STEP:
+        if (old == 1 && v == 0 && reg[R_SER_READ] == 1) ser_pos++;
+        break;
     case R_START:   /* the capture is complete at once; TakeAVGData polls for the 3 */
         if (v && !reg[R_HWTRIG]) {
             stream = last = cap_from_regs();
@@ -211,7 +246,7 @@ static void reg_write(int a, int v)
         if (v == 1)
             for (int i = 0; i < NREG; i++) {
                 fifo_put(i);
-                fifo_put(reg[i]);
+                fifo_put(i == R_SER_STEP ? (reg[i] & ~2) | ser_out() << 1 : reg[i]);
             }
         break;
     case R_SUMS:

@@ -78,6 +78,57 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
+    Public Sub WriteCfgSlowShiftsEachBitThroughBothDiesOfA12BitCardAndReadsItBack()
+        Dim readBack = Function(Bit As String)
+                           Ui.Fire(Ui.Main, "WriteVerfCFG_Click")
+                           Assert.Equal("Wrote Config Register Data", Ui.Status)
+                           Return Ui.Run(Function() Ui.Main.ToolTip1.GetToolTip(Ui.Main.Controls.Find(Bit, True)(0)))
+                       End Function
+        Ui.Run(Sub()
+                   Ui.Main.DaughterCardCombo.Items.Add("DDC232-1 Daughter Card")
+                   Ui.Main.DaughterCardCombo.SelectedIndex = 1
+                   Ui.Main.ConvConfigCombo.SelectedIndex = 1
+               End Sub)
+        Try
+            Ui.Fire(Ui.Main, "Bit4Text_Toggle")
+            Assert.Equal("Input:1 Top:1 Bottom:1", readBack("Bit4Text"))
+            Ui.Run(Sub()
+                       Dim m = Ui.Main
+                       Assert.Equal("Input:0 Top:0 Bottom:0", m.ToolTip1.GetToolTip(m.Bit3Text))
+                       Assert.Equal(1, m.ConvConfigCombo.SelectedIndex)
+                       For Each bit In {m.Bit11Text, m.Bit8Text, m.Bit4Text, m.Bit3Text, m.Bit0Text}
+                           Assert.Equal(ColorTranslator.FromOle(&H80000012), bit.ForeColor)
+                       Next
+                   End Sub)
+            Ui.Fire(Ui.Main, "Bit4Text_Toggle")
+            Assert.Equal("Input:0 Top:0 Bottom:0", readBack("Bit4Text"))
+            Ui.Run(Sub() Ui.Main.DaughterCardCombo.SelectedIndex = 0)
+            Assert.Equal("Explanation of error", readBack("Bit4Text"))
+        Finally
+            Ui.Run(Sub()
+                       Ui.Main.DaughterCardCombo.SelectedIndex = 0
+                       Ui.Main.DaughterCardCombo.Items.RemoveAt(1)
+                       Ui.Main.ConvConfigCombo.SelectedIndex = 0
+                   End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WriteCfgSlowWithNoBoardAnsweringEndsInItsErrorExit()
+        Ui.Run(Sub() USBmod.USBdev = 1)
+        Try
+            Ui.Fire(Ui.Main, "WriteVerfCFG_Click")
+            Assert.Equal("Error Writing Config Register", Ui.Status)
+            Assert.Equal(2, Ui.Run(Function() Ui.Main.ConvConfigCombo.SelectedIndex))
+        Finally
+            Ui.Run(Sub()
+                       USBmod.USBdev = 0
+                       Ui.Main.ConvConfigCombo.SelectedIndex = 0
+                   End Sub)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ResetBitSetStopsWriteCfgAndRefreshAllThenLeavesFastDataDisabled()
         Ui.Fire(Ui.Main, "Bit14Text_Toggle")
         Try
