@@ -505,6 +505,7 @@ EndOfLoop:
 
 
             ddcData(k).Ybits = ByteCount
+            ddcData(k).Ycal = If(ByteCount = 20, 4096, 256)
 
             ' This can be fractional when the word count is not a multiple of 2N.
             ddcData(k).Items = CDbl(ArraySizeEstimate) / (NumChannels * 2)
@@ -592,6 +593,7 @@ EndOfLoop:
         Exit Function
 
 CancelRead:
+        TakingData = False
         TakeData.ErrMessage = "Cancelled read"
 
         Data = Nothing
@@ -601,6 +603,7 @@ CancelRead:
         Exit Function
 
 USBError:
+        TakingData = False
         TakeData.ErrMessage = "USB error"
 
         Data = Nothing
@@ -611,6 +614,7 @@ USBError:
         Exit Function
 
 OHNO:
+        TakingData = False
         Data = Nothing
         ConvData = Nothing
         System.GC.Collect() 'send appropriate message to garbage collector

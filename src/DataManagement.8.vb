@@ -44,6 +44,7 @@ Partial Module DataManagement
         For ChannelLoop = 0 To nChannels * 2 - 1
             System.Windows.Forms.Application.DoEvents()
             ddcData(ChannelLoop).Ybits = dBits
+            ddcData(ChannelLoop).Ycal = If(dBits = 20, 4096, 256)
             ddcData(ChannelLoop).Xaddr = Nothing
             ddcData(ChannelLoop).Xdat = Nothing
             ddcData(ChannelLoop).Ydat = Nothing
@@ -205,6 +206,7 @@ Partial Module DataManagement
         For ChannelLoop = 0 To nChannels * 2 - 1
             System.Windows.Forms.Application.DoEvents()
             ddcData(ChannelLoop).Ybits = dBits
+            ddcData(ChannelLoop).Ycal = If(dBits = 20, 4096, 256)
             ddcData(ChannelLoop).Items = 0
             ddcData(ChannelLoop).Xaddr = Nothing
             ddcData(ChannelLoop).Xdat = Nothing
@@ -508,10 +510,12 @@ Partial Module DataManagement
 
         Exit Function
 Cancel_TakingData:
+        TakingData = False
         TakeAVGData.ErrMessage = "Cancelled read"
         System.GC.Collect()
         Exit Function
 ErrorTakingData:
+        TakingData = False
 
         TakeAVGData.ErrMessage = "USB error"
         System.GC.Collect()
@@ -520,6 +524,7 @@ ErrorTakingData:
 ' Reached for an unsupported channel count or a failed command in the poll loop. ErrMessage keeps
 ' its default text and ErrCode stays -1.
 ErrorTakeData:
+        TakingData = False
         System.GC.Collect()
         Main_Renamed.CancelRead.Enabled = False
 Exit_Function:

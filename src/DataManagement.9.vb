@@ -475,7 +475,7 @@ ExitFunctionWithOutSettingName:
             ' Three range bits, e.g. 1, 0, 1 give 5.
             ddcData(nThisSet).Yrange = CShort(Val(Main_Renamed.Bit11Text.Text) * 4 + Val(Main_Renamed.Bit10Text.Text) * 2 + Val(Main_Renamed.Bit9Text.Text))
 
-            ddcData(nThisSet).Ycal = 4096
+            ddcData(nThisSet).Ycal = If(ddcData(nThisSet).Ybits = 20, 4096, 256)
 
             If Main_Renamed.UsingCapBoard.Checked = True Then
                 ' 32 sets per board, wrapping after 8 boards, e.g. set 70 gives board 2 and set

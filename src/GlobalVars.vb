@@ -100,6 +100,8 @@ Friend Module GlobalVars
 
     Public VoltBox1 As VoltBoxType
     Public FFTY() As ProMathLib.complex
-    Public PreferenceValues() As String
+    ' The program's preferences, as GenerateRandomData reads them: (0) part number, (1) number of
+    ' parts, (5) points per set, (6) one channel's index, or negative for all channels.
+    Public PreferenceValues() As String = {"232", "1", "", "", "", "1024", "-1"}
 
 End Module

@@ -614,6 +614,7 @@ st:
 
 
                 ClearAllCurves(zg1)
+                FFTon_Click(sender, e)
 
             Else
 

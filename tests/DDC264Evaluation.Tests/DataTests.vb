@@ -120,6 +120,56 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub ALoadedFileGivesTheSamePpmSummaryOnAFreshStartAndAfterFastDataAndTheGraphAgrees()
+        Dim file = Path.Combine(Path.GetTempPath(), "ddc264-data-" & Guid.NewGuid().ToString("N") & ".csv")
+        IO.File.WriteAllLines(file, From name In {"1A", "2A", "1B", "2B"} From y In {528384, 528388} Select name & ",0.000000000," & y & ".000000000,7,4.096000000,20")
+        Dim load = Function()
+                       Ui.Files.Enqueue(file)
+                       Assert.Empty(Ui.Fire(Ui.Main, "DataLoad_Click"))
+                       Return Ui.Run(Function() Captured.SummaryRows())
+                   End Function
+        Try
+            ' As a fresh start holds the sets: no offset yet.
+            Ui.Run(Sub() Array.ForEach(Enumerable.Range(0, DataManagement.ddcData.Length).ToArray(), Sub(i) DataManagement.ddcData(i).Ycal = 0))
+            Dim fresh = load()
+            Captured.Take()
+            Dim afterFastData = load()
+            Assert.Equal(fresh("1A"), afterFastData("1A"))
+            Assert.Equal((528386 - 4096) / (2 ^ 20 - 4097) * 1000000.0, fresh("1A")(0), 0.006)
+            Ui.Run(Sub() Ui.Main.UseGraph.Checked = True)
+            Ui.Fire(Ui.Main, "AllChannelsCandlestickButton_Click")
+            Dim candle = Ui.Run(Function() DirectCast(Ui.Main.zg1.GraphPane.CurveList(0).Points(0), ZedGraph.StockPt))
+            Assert.Equal(fresh("1A")(0), (candle.Open + candle.Close) / 2, 0.006)
+        Finally
+            Ui.Run(Sub() Ui.Main.UseGraph.Checked = True)
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GenerateRandomDataFillsTheSetsItNamesAndRefusesTooFewParts()
+        Dim parts = GlobalVars.PreferenceValues(1)
+        Try
+            Assert.Empty(Ui.Fire(Ui.Main, "DataGenRand_Click"))
+            Assert.Equal("Random Data Generated.", Ui.Status)
+            Ui.Run(Sub()
+                       Assert.Equal(64, CInt(DataManagement.NumDataSets))
+                       Assert.Equal({"Channel 01A", "Channel 01B", "Channel 32B"}, {DataManagement.ddcData(0).Name, DataManagement.ddcData(1).Name, DataManagement.ddcData(63).Name})
+                       For i = 0 To 63
+                           Dim y = Captured.Samples(i)
+                           Assert.Equal(1024, y.Length)
+                           Assert.All(y, Sub(v) Assert.True(v >= 0 AndAlso v < 1))
+                           Assert.True(y.Distinct().Count() > 1000)
+                       Next
+                   End Sub)
+            GlobalVars.PreferenceValues(1) = "0"
+            Assert.Equal({"Too few parts.  Aborting."}, Ui.Fire(Ui.Main, "DataGenRand_Click"))
+        Finally
+            GlobalVars.PreferenceValues(1) = parts
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ACancelledLoadEndsWithItsMessageAndLeavesNoDataToSave()
         Dim file = Path.Combine(Path.GetTempPath(), "ddc264-data-" & Guid.NewGuid().ToString("N") & ".csv")
         Dim sets = Ui.Run(Function() DataManagement.NumDataSets)

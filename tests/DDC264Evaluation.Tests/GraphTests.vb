@@ -104,17 +104,22 @@ Public Class GraphTests
     End Function
 
     <Fact>
-    Public Sub FftDrawsTheDbSpectrumOfTheSelectedChannelThroughTheChosenWindow()
+    Public Sub FftDrawsTheDbSpectrumOfTheSelectedChannelThroughTheChosenWindowAndFastDataRedrawsIt()
         Captured.Take()
         Try
             Ui.Fire(Ui.Main, "FFTon_Click")
             Ui.Run(Sub() Ui.Main.zChannelCombo.SelectedIndex = 5)
             Dim y = Ui.Run(Function() Captured.Samples(5))
             Dim n = y.Length
+            Dim blackman = Function(i As Integer) 0.42 - 0.5 * Math.Cos(2 * Math.PI * i / n) + 0.08 * Math.Cos(4 * Math.PI * i / n)
             Assert.Equal("FFT, Rectangular Windowing", Ui.Run(Function() Ui.Main.CB2.Text))
             Assert.Equal(Spectrum(y, Function(i) 1), Drawn().Single().Ys, New Near)
             Ui.Run(Sub() Ui.Main.CB2.SelectedIndex = Ui.Main.CB2.Items.IndexOf("FFT, Blackman Windowing"))
-            Assert.Equal(Spectrum(y, Function(i) 0.42 - 0.5 * Math.Cos(2 * Math.PI * i / n) + 0.08 * Math.Cos(4 * Math.PI * i / n)), Drawn().Single().Ys, New Near)
+            Assert.Equal(Spectrum(y, blackman), Drawn().Single().Ys, New Near)
+            Ui.Click(Ui.Run(Function() Ui.Main.FastData))
+            Dim taken = Ui.Run(Function() Captured.Samples(Ui.Main.zChannelCombo.SelectedIndex))
+            Assert.NotEqual(y, taken)
+            Assert.Equal(Spectrum(taken, blackman), Drawn().Single().Ys, New Near)
         Finally
             RestoreViews()
         End Try

@@ -76,7 +76,7 @@ Public Class HiddenControlTests
     End Sub
 
     <Fact>
-    Public Sub CancelStopsATakeDataRunWaitingForTheHardwareTrigger()
+    Public Sub CancelStopsATakeDataRunWaitingForTheHardwareTriggerAndTheNextRunCompletes()
         Ui.Run(Sub() Ui.Main.HardwareTriggerCombo.SelectedIndex = 1)
         Dim user = Ui.Run(Function()
                               Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
@@ -88,6 +88,13 @@ Public Class HiddenControlTests
             Ui.Click(Ui.Run(Function() Ui.Main.RefreshAllButton))
             Assert.Equal({"DataManagement.Takedata(): Cancelled read"}, Ui.Fire(Ui.Main, "TakeAndPlotDataButton_Click"))
             Assert.Equal("Error Taking Data.", Ui.Status)
+            Ui.Run(Sub()
+                       user.Dispose()
+                       Ui.Main.HardwareTriggerCombo.SelectedIndex = 0
+                   End Sub)
+            Ui.Click(Ui.Run(Function() Ui.Main.WriteRegs))
+            Assert.Empty(Ui.Fire(Ui.Main, "TakeAndPlotDataButton_Click"))
+            Assert.Equal("Done Taking Data.", Ui.Status)
         Finally
             Ui.Run(Sub()
                        user.Dispose()
