@@ -83,24 +83,24 @@ Partial Module DataManagement
             StrLn = StrLn & "DCLK Wait" & Delim
 
             '================= Visible bit labels =================
-            If Main_Renamed.Bit15V = True Then StrLn = StrLn & Main_Renamed.Bit15Text.Text & Delim
+            If Main_Renamed.Bit15V = True Then StrLn = StrLn & Main_Renamed.Bit15Name.Text & Delim
             ' These flags, in this order, must match the data row's bit labels, or the columns
             ' shift against the header.
-            If Main_Renamed.Bit14V = True Then StrLn = StrLn & Main_Renamed.Bit14Text.Text & Delim
-            If Main_Renamed.Bit13V = True Then StrLn = StrLn & Main_Renamed.Bit13Text.Text & Delim
-            If Main_Renamed.Bit12V = True Then StrLn = StrLn & Main_Renamed.Bit12Text.Text & Delim
-            If Main_Renamed.Bit11V = True Then StrLn = StrLn & Main_Renamed.Bit11Text.Text & Delim
-            If Main_Renamed.Bit10V = True Then StrLn = StrLn & Main_Renamed.Bit10Text.Text & Delim
-            If Main_Renamed.Bit9V = True Then StrLn = StrLn & Main_Renamed.Bit9Text.Text & Delim
-            If Main_Renamed.Bit8V = True Then StrLn = StrLn & Main_Renamed.Bit8Text.Text & Delim
-            If Main_Renamed.Bit7V = True Then StrLn = StrLn & Main_Renamed.Bit7Text.Text & Delim
-            If Main_Renamed.Bit6V = True Then StrLn = StrLn & Main_Renamed.Bit6Text.Text & Delim
-            If Main_Renamed.Bit5V = True Then StrLn = StrLn & Main_Renamed.Bit5Text.Text & Delim
-            If Main_Renamed.Bit4V = True Then StrLn = StrLn & Main_Renamed.Bit4Text.Text & Delim
-            If Main_Renamed.Bit3V = True Then StrLn = StrLn & Main_Renamed.Bit3Text.Text & Delim
-            If Main_Renamed.Bit2V = True Then StrLn = StrLn & Main_Renamed.Bit2Text.Text & Delim
-            If Main_Renamed.Bit1V = True Then StrLn = StrLn & Main_Renamed.Bit1Text.Text & Delim
-            If Main_Renamed.Bit0V = True Then StrLn = StrLn & Main_Renamed.Bit0Text.Text & Delim
+            If Main_Renamed.Bit14V = True Then StrLn = StrLn & Main_Renamed.Bit14Name.Text & Delim
+            If Main_Renamed.Bit13V = True Then StrLn = StrLn & Main_Renamed.Bit13Name.Text & Delim
+            If Main_Renamed.Bit12V = True Then StrLn = StrLn & Main_Renamed.Bit12Name.Text & Delim
+            If Main_Renamed.Bit11V = True Then StrLn = StrLn & Main_Renamed.Bit11Name.Text & Delim
+            If Main_Renamed.Bit10V = True Then StrLn = StrLn & Main_Renamed.Bit10Name.Text & Delim
+            If Main_Renamed.Bit9V = True Then StrLn = StrLn & Main_Renamed.Bit9Name.Text & Delim
+            If Main_Renamed.Bit8V = True Then StrLn = StrLn & Main_Renamed.Bit8Name.Text & Delim
+            If Main_Renamed.Bit7V = True Then StrLn = StrLn & Main_Renamed.Bit7Name.Text & Delim
+            If Main_Renamed.Bit6V = True Then StrLn = StrLn & Main_Renamed.Bit6Name.Text & Delim
+            If Main_Renamed.Bit5V = True Then StrLn = StrLn & Main_Renamed.Bit5Name.Text & Delim
+            If Main_Renamed.Bit4V = True Then StrLn = StrLn & Main_Renamed.Bit4Name.Text & Delim
+            If Main_Renamed.Bit3V = True Then StrLn = StrLn & Main_Renamed.Bit3Name.Text & Delim
+            If Main_Renamed.Bit2V = True Then StrLn = StrLn & Main_Renamed.Bit2Name.Text & Delim
+            If Main_Renamed.Bit1V = True Then StrLn = StrLn & Main_Renamed.Bit1Name.Text & Delim
+            If Main_Renamed.Bit0V = True Then StrLn = StrLn & Main_Renamed.Bit0Name.Text & Delim
 
             ' Per-channel column names are written only when there are two data sets per channel,
             ' e.g. ChannelCount "64" and NumDataSets 128. Otherwise the header has just AVG and

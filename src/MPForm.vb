@@ -58,14 +58,14 @@ Friend Class MPForm
         filename = FilePathText.Text
         Application.DoEvents()
         tempFilename = filename + "gain_10V.csv"
-        MainFileSaveSummaryData(tempFilename)
+        SaveStep(eventSender, eventArgs, tempFilename)
         Application.DoEvents()
         ' Every file from here on keeps 0.0 V.
         Main_Renamed.CalvirelVoltageText.Text = "0.0"
         Application.DoEvents()
 
         tempFilename = filename + "offset_0V.csv"
-        MainFileSaveSummaryData(tempFilename)
+        SaveStep(eventSender, eventArgs, tempFilename)
         Application.DoEvents()
 
         ' Bit2..Bit0 read as a binary number give the TM index in the file name: 0,0,1 is 1; 1,1,0
@@ -75,7 +75,7 @@ Friend Class MPForm
         Main_Renamed.Bit0Text.Text = "1"
         Application.DoEvents()
         tempFilename = filename + "offset_TM1.csv"
-        MainFileSaveSummaryData(tempFilename)
+        SaveStep(eventSender, eventArgs, tempFilename)
         Application.DoEvents()
 
         Main_Renamed.Bit2Text.Text = "1"
@@ -86,7 +86,7 @@ Friend Class MPForm
 
         Application.DoEvents()
         tempFilename = filename + "offset_TM6.csv"
-        MainFileSaveSummaryData(tempFilename)
+        SaveStep(eventSender, eventArgs, tempFilename)
         Application.DoEvents()
 
 
@@ -94,14 +94,14 @@ Friend Class MPForm
         Main_Renamed.ConvHighInt.Text = "8000"
         Application.DoEvents()
         tempFilename = filename + "ShortTint_TM6.csv"
-        MainFileSaveSummaryData(tempFilename)
+        SaveStep(eventSender, eventArgs, tempFilename)
         Application.DoEvents()
 
         Main_Renamed.ConvLowInt.Text = "16000"
         Main_Renamed.ConvHighInt.Text = "16000"
         Application.DoEvents()
         tempFilename = filename + "LongTint_TM6.csv"
-        MainFileSaveSummaryData(tempFilename)
+        SaveStep(eventSender, eventArgs, tempFilename)
         Application.DoEvents()
 
         Main_Renamed.Bit2Text.Text = "0"
@@ -109,7 +109,7 @@ Friend Class MPForm
         Main_Renamed.Bit0Text.Text = "0"
         Application.DoEvents()
         tempFilename = filename + "LongTint_TM0.csv"
-        MainFileSaveSummaryData(tempFilename)
+        SaveStep(eventSender, eventArgs, tempFilename)
         Application.DoEvents()
 
         ' Integration times go back to 1667, but nDvalidRead ends at 8192 rather than the 1024
@@ -118,5 +118,18 @@ Friend Class MPForm
         Main_Renamed.ConvHighInt.Text = "1667"
         Main_Renamed.nDvalidRead.Text = "8192"
 
+    End Sub
+
+    ''' <summary>
+    ''' Saves one step's summary of a capture taken with that step's settings: they reach the
+    ''' board and the derived labels as the main window's own handlers take them.
+    ''' </summary>
+    Private Sub SaveStep(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs, ByVal FileName As String)
+        Main_Renamed.EvaluateDerivedParameters(eventSender, eventArgs)
+        Main_Renamed.WriteRegs_Click(eventSender, eventArgs)
+        Main_Renamed.WriteVerfCFGFast_Click(eventSender, eventArgs)
+        Main_Renamed.SetVCalvirel_Click(eventSender, eventArgs)
+        Main_Renamed.TakeAndPlotDataButton_Click(eventSender, eventArgs)
+        MainFileSaveSummaryData(FileName)
     End Sub
 End Class

@@ -23,7 +23,10 @@ Friend Class NCMode
 	End Sub
 	
 	Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
-		' Only the low-side settings are logged, paired with SummaryList row 0 as it stands now.
+		' The fields are written to the board and data is taken, as Loop Controls does. Only the
+		' low-side settings are logged, paired with SummaryList row 0 of that capture.
+		Main_Renamed.WriteRegs_Click(eventSender, eventArgs)
+		Main_Renamed.TakeAndPlotDataButton_Click(eventSender, eventArgs)
 		NClist.Items.Add("CONV," & Main_Renamed.ConvLowInt.Text & ",Wait," & Main_Renamed.CONVLowWait.Text & "," & VB6.GetItemString(Main_Renamed.SummaryList, 0))
 	End Sub
 	

@@ -56,8 +56,8 @@ Public Class Notifications
 
         If (dorrovo_gartatia_check.Checked) Then
             ' Every fixed address carries its own trailing comma so the next one can be appended
-            ' directly. If the other box is unchecked, the list ends with a comma. If nothing is
-            ' checked, it is empty.
+            ' directly; the list is handed on without its last one. If nothing is checked, it is
+            ' empty.
             ReplyEmailNames = ReplyEmailNames & "test_lead@evm.example,"
         End If
         If (gartatia_dorrovo_gmail_check.Checked) Then
@@ -76,7 +76,7 @@ Public Class Notifications
             ' Appended last and unchanged, so it must already be comma separated.
             ReplyEmailNames = ReplyEmailNames & OtherEmailAddressesText.Text
         End If
-        ReplyEmail = ReplyEmailNames
+        ReplyEmail = ReplyEmailNames.TrimEnd(","c)
 
         ' The prefix is used as typed. "Oven A" plus " - Test Email" gives "Oven A - Test Email".
         SubjectText = SubjectPrefixText.Text & SubjText

@@ -213,7 +213,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub MeasureParametersSavesASummaryPerStepWithThatStepsTiming()
+    Public Sub MeasureParametersSavesASummaryPerStepOfACaptureWithThatStepsSettings()
         Dim dir = NewTempDir()
         Dim m = Ui.Main
         Dim fields As Control() = {m.CalvirelVoltageText, m.ConvLowInt, m.ConvHighInt, m.ClkCountHigh, m.ClkCountLow, m.DclkHigh, m.DclkLow, m.nDvalidIgnore, m.nDvalidRead, m.DclkWait, m.ClkCfgHigh, m.ClkCfgLow, m.Bit11Text, m.Bit10Text, m.Bit9Text, m.Bit2Text, m.Bit1Text, m.Bit0Text}
@@ -226,20 +226,29 @@ Public Class FormTests
                 Ui.Files.Enqueue(Path.Combine(dir, s & ".csv"))
             Next
             Ui.Run(Sub() f.FilePathText.Text = dir)
+            Ui.Fire(Ui.Main, "InitializeCalvirel_Click")
             Assert.Empty(Ui.Fire(f, "RunTests2_Click"))
-            Dim convLow = steps.Select(Function(s) File.ReadAllLines(Path.Combine(dir, s & ".csv")).First(Function(l) l.StartsWith("CONV Low Int,")).Split(","c)(1))
-            Assert.Equal({"1667", "1667", "1667", "1667", "8000", "16000", "16000"}, convLow)
-            Assert.Equal({"1667", "8192", dir & "\"}, Texts({m.ConvLowInt, m.nDvalidRead, f.FilePathText}))
+            Dim files = steps.Select(Function(s) File.ReadAllLines(Path.Combine(dir, s & ".csv"))).ToArray()
+            Dim conv = files.Select(Function(l) l.First(Function(x) x.StartsWith("CONV Low Int,")).Split(","c)).ToArray()
+            Assert.Equal({"1667", "1667", "1667", "1667", "8000", "16000", "16000"}, conv.Select(Function(c) c(1)))
+            Assert.NotEqual(conv(3)(2), conv(4)(2))
+            Dim data = files.Select(Function(l) l.SkipWhile(Function(x) Not x.StartsWith("Channel,Average,")).ToArray()).ToArray()
+            Assert.NotEmpty(data(3))
+            Assert.NotEqual(data(3), data(4))
+            Assert.Equal({"1667", "8192", dir & "\", "0.0"}, Texts({m.ConvLowInt, m.nDvalidRead, f.FilePathText, Ui.Run(Function() Forms.Instruments.Calvirel01Vtext)}))
         Finally
             SetTexts(fields, before)
             InitialWorkingDir = workingDir
-            Ui.Run(Sub() f.Close())
+            Ui.Run(Sub()
+                       f.Close()
+                       Forms.Instruments.Close()
+                   End Sub)
             Directory.Delete(dir, True)
         End Try
     End Sub
 
     <Fact>
-    Public Sub NonContinuousModeStepsTheTimingFieldsAndLogsThem()
+    Public Sub NonContinuousModeStepsTheTimingFieldsAndLogsACaptureTakenWithThem()
         Dim m = Ui.Main
         Dim fields As Control() = {m.ConvLowInt, m.ConvHighInt, m.CONVLowWait, m.CONVHighWait}
         Dim before = Texts(fields)
@@ -251,7 +260,8 @@ Public Class FormTests
             Ui.Click(f.Command3)
             Assert.Equal({"2952", "2952", "51", "51"}, Texts(fields))
             Ui.Click(f.Command4)
-            Assert.StartsWith("CONV,2952,Wait,51,", Items(f.NClist).Single())
+            Assert.Equal("Done Taking Data.", Ui.Status)
+            Assert.Equal("CONV,2952,Wait,51," & Items(m.SummaryList)(0), Items(f.NClist).Single())
             Ui.Click(f.Command5)
             Assert.Empty(Items(f.NClist))
         Finally

@@ -172,7 +172,8 @@ Public Class HiddenControlTests
                        For Each column In {Tuple.Create("CONV Low Int", m.ConvLowInt.Text), Tuple.Create("CONV Low Time", m.ConvLowIntTime.Text),
                                            Tuple.Create("CONV High Int", m.ConvHighInt.Text), Tuple.Create("CONV High Time", m.ConvHighIntTime.Text),
                                            Tuple.Create("/DVALID ignore", m.nDvalidIgnore.Text), Tuple.Create("/DVALID read", m.nDvalidRead.Text),
-                                           Tuple.Create("256A_AVG", Str(DataManagement.ddcData(0).Yavg)), Tuple.Create("01B_RMS", Str(DataManagement.ddcData(511).Yrms))}
+                                           Tuple.Create("256A_AVG", Str(DataManagement.ddcData(0).Yavg)), Tuple.Create("01B_RMS", Str(DataManagement.ddcData(511).Yrms)),
+                                           Tuple.Create(m.Bit11Name.Text, m.Bit11Text.Text), Tuple.Create(m.Bit4Name.Text, m.Bit4Text.Text)}
                            Assert.Equal(column.Item2, row(Array.IndexOf(header, column.Item1)))
                        Next
                        Assert.NotEqual(m.ConvLowIntTime.Text, m.ConvHighIntTime.Text)

@@ -28,34 +28,46 @@ Public Class NotificationTests
         Throw New TimeoutException("The SMTP server did not start.")
     End Function
 
+    ''' <summary>Ticks recipients on a fresh Notifications form, presses Send Test Email and returns the count of messages shown.</summary>
+    Private Shared Function Send(ByVal Tick As Action(Of Notifications)) As Integer
+        Return Ui.Run(
+            Function()
+                Dim before = Ui.Messages.Count
+                Dim form = Global.DDC264_Evaluation.My.MyProject.Forms.Notifications
+                form.Show()
+                Tick(form)
+                form.SendTestEmail.PerformClick()
+                form.Close()
+                Return Ui.Messages.Count - before
+            End Function)
+    End Function
+
+    ''' <summary>What the server printed once it has received Count messages.</summary>
+    Private Shared Function Messages(ByVal Received As Text.StringBuilder, ByVal Count As Integer) As String
+        Dim text = ""
+        For i = 1 To 100
+            SyncLock Received
+                text = Received.ToString()
+            End SyncLock
+            If Split(text, "END MESSAGE").Length - 1 >= Count Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return text
+    End Function
+
     <Fact>
     Public Sub SendTestEmailDeliversOneMessageToTheTickedRecipients()
         Dim received As New Text.StringBuilder
         Using server = StartSmtpServer(received)
             Try
                 Dim caption = Ui.Run(Function() Ui.Main.Text)
-                Dim failures = Ui.Run(
-                    Function()
-                        Dim before = Ui.Messages.Count
-                        Dim form = Global.DDC264_Evaluation.My.MyProject.Forms.Notifications
-                        form.Show()
-                        form.dorrovo_gartatia_check.Checked = True
-                        form.other_check.Checked = True
-                        form.OtherEmailAddressesText.Text = "operator@lab.example"
-                        form.SubjectPrefixText.Text = "Oven A"
-                        form.SendTestEmail.PerformClick()
-                        form.Close()
-                        Return Ui.Messages.Count - before
-                    End Function)
-                Assert.Equal(0, failures)
-                Dim text = ""
-                For i = 1 To 100
-                    SyncLock received
-                        text = received.ToString()
-                    End SyncLock
-                    If text.Contains("END MESSAGE") Then Exit For
-                    Threading.Thread.Sleep(100)
-                Next
+                Assert.Equal(0, Send(Sub(form)
+                                         form.dorrovo_gartatia_check.Checked = True
+                                         form.other_check.Checked = True
+                                         form.OtherEmailAddressesText.Text = "operator@lab.example"
+                                         form.SubjectPrefixText.Text = "Oven A"
+                                     End Sub))
+                Dim text = Messages(received, 1)
                 Assert.Equal(1, Split(text, "MESSAGE FOLLOWS").Length - 1)
                 Dim headers = text.Substring(0, text.IndexOf(vbLf & vbLf))
                 Assert.Matches("(?m)^To: test_lead@evm\.example, ?operator@lab\.example", headers)
@@ -66,6 +78,14 @@ Public Class NotificationTests
                 Assert.Contains(caption, body)
                 Assert.Contains("Unit Number: " & Ui.Run(Function() Ui.Main.UnitNumberText.Text), body)
                 Assert.Contains("Test Email - character test:", body)
+
+                Assert.Equal(0, Send(Sub(form)
+                                         form.dorrovo_gartatia_check.Checked = True
+                                         form.evvoza_check.Checked = True
+                                     End Sub))
+                text = Messages(received, 2)
+                Assert.Equal(2, Split(text, "MESSAGE FOLLOWS").Length - 1)
+                Assert.Matches("(?m)^To: test_lead@evm\.example, ?apps_engineer@evm\.example\r?$", text.Substring(text.LastIndexOf("MESSAGE FOLLOWS")))
             Finally
                 server.Kill()
             End Try
