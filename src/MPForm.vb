@@ -121,11 +121,10 @@ Friend Class MPForm
     End Sub
 
     ''' <summary>
-    ''' Saves one step's summary of a capture taken with that step's settings: they reach the
-    ''' board and the derived labels as the main window's own handlers take them.
+    ''' Saves one step's summary of a capture taken with that step's settings, which reach the
+    ''' board and the Calvirel through the main window's own handlers.
     ''' </summary>
     Private Sub SaveStep(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs, ByVal FileName As String)
-        Main_Renamed.EvaluateDerivedParameters(eventSender, eventArgs)
         Main_Renamed.WriteRegs_Click(eventSender, eventArgs)
         Main_Renamed.WriteVerfCFGFast_Click(eventSender, eventArgs)
         Main_Renamed.SetVCalvirel_Click(eventSender, eventArgs)

@@ -231,7 +231,6 @@ Public Class FormTests
             Dim files = steps.Select(Function(s) File.ReadAllLines(Path.Combine(dir, s & ".csv"))).ToArray()
             Dim conv = files.Select(Function(l) l.First(Function(x) x.StartsWith("CONV Low Int,")).Split(","c)).ToArray()
             Assert.Equal({"1667", "1667", "1667", "1667", "8000", "16000", "16000"}, conv.Select(Function(c) c(1)))
-            Assert.NotEqual(conv(3)(2), conv(4)(2))
             Dim data = files.Select(Function(l) l.SkipWhile(Function(x) Not x.StartsWith("Channel,Average,")).ToArray()).ToArray()
             Assert.NotEmpty(data(3))
             Assert.NotEqual(data(3), data(4))
