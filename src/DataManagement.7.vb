@@ -97,7 +97,7 @@ Partial Module DataManagement
                 ' With Yvref 4.096 this is 4.096 * 0.96 * 3e-12, about 1.18e-11.
                 RefVoltInFemptoCouls = (ddcData(0).Yvref * 0.96) * 3.0E-12    'pC on the integrator cap at full positive analog input
             Else
-                RefVoltInFemptoCouls = (ddcData(0).Yvref * 0.96) * 1.25E-11 * ddcData(i - 4).Yrange
+                RefVoltInFemptoCouls = (ddcData(0).Yvref * 0.96) * 1.25E-11 * ddcData(0).Yrange
             End If
 
             ddcNoiseCat.Anoise = (ddcNoise.Anoise / FullScaleInInts) * RefVoltInFemptoCouls

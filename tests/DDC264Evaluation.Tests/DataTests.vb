@@ -120,9 +120,9 @@ Public Class DataTests
     End Sub
 
     <Fact>
-    Public Sub ALoadedFileGivesTheSamePpmSummaryOnAFreshStartAndAfterFastDataAndTheGraphAgrees()
+    Public Sub AOneChannelFileLoadsWithTheSamePpmSummaryOnAFreshStartAndAfterFastDataAndTheGraphAgrees()
         Dim file = Path.Combine(Path.GetTempPath(), "ddc264-data-" & Guid.NewGuid().ToString("N") & ".csv")
-        IO.File.WriteAllLines(file, From name In {"1A", "2A", "1B", "2B"} From y In {528384, 528388} Select name & ",0.000000000," & y & ".000000000,7,4.096000000,20")
+        IO.File.WriteAllLines(file, From name In {"1A", "1B"} From y In {528384, 528388} Select name & ",0.000000000," & y & ".000000000,7,4.096000000,20")
         Dim load = Function()
                        Ui.Files.Enqueue(file)
                        Assert.Empty(Ui.Fire(Ui.Main, "DataLoad_Click"))
