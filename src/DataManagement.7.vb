@@ -505,7 +505,7 @@ EndOfLoop:
 
 
             ddcData(k).Ybits = ByteCount
-            ddcData(k).Ycal = If(ByteCount = 20, 4096, 256)
+            ddcData(k).Ycal = FormatYcal(ByteCount)
 
             ' This can be fractional when the word count is not a multiple of 2N.
             ddcData(k).Items = CDbl(ArraySizeEstimate) / (NumChannels * 2)

@@ -44,7 +44,7 @@ Partial Module DataManagement
         For ChannelLoop = 0 To nChannels * 2 - 1
             System.Windows.Forms.Application.DoEvents()
             ddcData(ChannelLoop).Ybits = dBits
-            ddcData(ChannelLoop).Ycal = If(dBits = 20, 4096, 256)
+            ddcData(ChannelLoop).Ycal = FormatYcal(dBits)
             ddcData(ChannelLoop).Xaddr = Nothing
             ddcData(ChannelLoop).Xdat = Nothing
             ddcData(ChannelLoop).Ydat = Nothing
@@ -206,7 +206,7 @@ Partial Module DataManagement
         For ChannelLoop = 0 To nChannels * 2 - 1
             System.Windows.Forms.Application.DoEvents()
             ddcData(ChannelLoop).Ybits = dBits
-            ddcData(ChannelLoop).Ycal = If(dBits = 20, 4096, 256)
+            ddcData(ChannelLoop).Ycal = FormatYcal(dBits)
             ddcData(ChannelLoop).Items = 0
             ddcData(ChannelLoop).Xaddr = Nothing
             ddcData(ChannelLoop).Xdat = Nothing

@@ -32,6 +32,13 @@ Partial Module DataManagement
         Dim Ycal As Double 'Calibration factor for Yfull
     End Structure
 
+    ''' <summary>
+    ''' The zero-code offset, a DataSet's Ycal, of data in this format: 4096 for 20 bit, else 256.
+    ''' </summary>
+    Function FormatYcal(ByVal Bits As Integer) As Double
+        Return If(Bits = 20, 4096, 256)
+    End Function
+
     Structure AvgNoiseSet
         Dim Anoise As Double
         Dim Bnoise As Double
@@ -475,7 +482,7 @@ ExitFunctionWithOutSettingName:
             ' Three range bits, e.g. 1, 0, 1 give 5.
             ddcData(nThisSet).Yrange = CShort(Val(Main_Renamed.Bit11Text.Text) * 4 + Val(Main_Renamed.Bit10Text.Text) * 2 + Val(Main_Renamed.Bit9Text.Text))
 
-            ddcData(nThisSet).Ycal = If(ddcData(nThisSet).Ybits = 20, 4096, 256)
+            ddcData(nThisSet).Ycal = FormatYcal(ddcData(nThisSet).Ybits)
 
             If Main_Renamed.UsingCapBoard.Checked = True Then
                 ' 32 sets per board, wrapping after 8 boards, e.g. set 70 gives board 2 and set

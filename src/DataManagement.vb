@@ -460,7 +460,7 @@ Partial Module DataManagement
                         ddcData(j).Yrange = DS_Rng
                         ddcData(j).Yvref = DS_Vref
                         ddcData(j).Ybits = DS_Bits
-                        ddcData(j).Ycal = If(DS_Bits = 20, 4096, 256)
+                        ddcData(j).Ycal = FormatYcal(DS_Bits)
                         CurrName = DS_Name
                         CurrIndex = j
                         ' Setting j to NumDataSets stops the search once the name is found. A row

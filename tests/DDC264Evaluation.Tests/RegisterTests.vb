@@ -79,11 +79,11 @@ Public Class RegisterTests
 
     <Fact>
     Public Sub WriteCfgSlowShiftsEachBitThroughBothDiesOfA12BitCardAndReadsItBack()
-        Dim readBack = Function(Bit As String)
-                           Ui.Fire(Ui.Main, "WriteVerfCFG_Click")
-                           Assert.Equal("Wrote Config Register Data", Ui.Status)
-                           Return Ui.Run(Function() Ui.Main.ToolTip1.GetToolTip(Ui.Main.Controls.Find(Bit, True)(0)))
-                       End Function
+        Dim bit4ReadBack = Function()
+                               Ui.Fire(Ui.Main, "WriteVerfCFG_Click")
+                               Assert.Equal("Wrote Config Register Data", Ui.Status)
+                               Return Ui.Run(Function() Ui.Main.ToolTip1.GetToolTip(Ui.Main.Bit4Text))
+                           End Function
         Ui.Run(Sub()
                    Ui.Main.DaughterCardCombo.Items.Add("DDC232-1 Daughter Card")
                    Ui.Main.DaughterCardCombo.SelectedIndex = 1
@@ -91,7 +91,7 @@ Public Class RegisterTests
                End Sub)
         Try
             Ui.Fire(Ui.Main, "Bit4Text_Toggle")
-            Assert.Equal("Input:1 Top:1 Bottom:1", readBack("Bit4Text"))
+            Assert.Equal("Input:1 Top:1 Bottom:1", bit4ReadBack())
             Ui.Run(Sub()
                        Dim m = Ui.Main
                        Assert.Equal("Input:0 Top:0 Bottom:0", m.ToolTip1.GetToolTip(m.Bit3Text))
@@ -101,9 +101,9 @@ Public Class RegisterTests
                        Next
                    End Sub)
             Ui.Fire(Ui.Main, "Bit4Text_Toggle")
-            Assert.Equal("Input:0 Top:0 Bottom:0", readBack("Bit4Text"))
+            Assert.Equal("Input:0 Top:0 Bottom:0", bit4ReadBack())
             Ui.Run(Sub() Ui.Main.DaughterCardCombo.SelectedIndex = 0)
-            Assert.Equal("Explanation of error", readBack("Bit4Text"))
+            Assert.Equal("Explanation of error", bit4ReadBack())
         Finally
             Ui.Run(Sub()
                        Ui.Main.DaughterCardCombo.SelectedIndex = 0
