@@ -35,7 +35,7 @@ Public Class CLKCONVSkewForm
         SaveFileDialog1.Title = "Save File As"
         SaveFileDialog1.DefaultExt = "csv"
         SaveFileDialog1.InitialDirectory = "C"
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then GoTo Done
         InputName = SaveFileDialog1.FileName
         ' Strips the last four characters, expecting a ".csv" name: "C:\run.csv" gives
         ' "C:\run_noise.csv". An empty name makes Left fail, which sends control to ErrHandler.
@@ -68,20 +68,20 @@ Public Class CLKCONVSkewForm
         EndnS = (Val(EndnSBox.Text))
 
         If StepSize = 0 Then
-            Exit Sub
+            GoTo Done
         End If
 
         If StartSkew >= EndSkew And StepSize >= 0 Then
-            Exit Sub
+            GoTo Done
         ElseIf StartSkew <= EndSkew And StepSize <= 0 Then
-            Exit Sub
+            GoTo Done
         End If
 
         ' Example: Start 0, End 10, Step 2 gives 10/2 + 1 = 6 steps. CInt rounds, so an uneven
         ' range (End 9) gives 5.
         NumSteps = CInt((EndSkew - StartSkew) / StepSize) + 1
         If NumSteps <= 2 Then
-            Exit Sub
+            GoTo Done
         End If
 
         ReDim iSkew(NumSteps)

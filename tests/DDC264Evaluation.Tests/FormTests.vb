@@ -375,7 +375,13 @@ Public Class FormTests
         Ui.Click(Ui.Run(Function() Ui.Main.RefreshAllButton))
         Dim f = Open("OffsetVsCLKCONVSkewToolStripMenuItem_Click", Function() Forms.CLKCONVSkewForm)
         Try
-            SetTexts({f.StartBox, f.EndBox, f.StepBox, f.StartnSBox, f.EndnSBox}, {"0", "2", "1", "0", "1"})
+            ' A step of zero sweeps nothing and leaves Start Sweep usable.
+            SetTexts({f.StartBox, f.EndBox, f.StepBox, f.StartnSBox, f.EndnSBox}, {"0", "2", "0", "0", "1"})
+            Ui.Files.Enqueue(Path.Combine(dir, "zero.csv"))
+            Ui.Click(f.StartSweep)
+            Assert.True(Ui.Run(Function() f.StartSweep.Enabled))
+
+            Ui.Run(Sub() f.StepBox.Text = "1")
             Ui.Files.Enqueue(Path.Combine(dir, "skew.csv"))
             Assert.Empty(Ui.Click(f.StartSweep))
             For Each name In {"skew.csv", "skew_noise.csv"}
