@@ -171,8 +171,8 @@ Partial Module DataManagement
         TakeData_old.ErrMessage = "Error before even starting to take data"
         TakeData_old.ErrCode = "-1"
 
-        ' This flag blocks a second take while one is running. It is reset only at the successful
-        ' end, so every earlier Exit Function leaves it set.
+        ' This flag blocks a second take while one is running. It is reset at the successful
+        ' end and on each board-error exit.
         If TakingData Then
             TakeData_old.ErrMessage = "Already trying to take data."
             Exit Function
@@ -231,7 +231,7 @@ Partial Module DataManagement
 
         'Cover ourselves for unforeseen problems in reading back from motherboard...
 
-        If LastFunction.ErrCode <> 0 Then Exit Function
+        If LastFunction.ErrCode <> 0 Then TakingData = False : Exit Function
 
         'Set the number of data bits based on the mode flag...
         If BIN2DEC(VB.Left(VB.Right(LastFunction.ErrMessage, 14), 1), True) = 1 Then
@@ -355,7 +355,7 @@ Partial Module DataManagement
 
             TakeData_old.ErrMessage = "Error reading back RAM data from shift reg on motherboard"
             System.Windows.Forms.Application.DoEvents()
-            If LastFunction.ErrCode <> 0 Then Exit Function
+            If LastFunction.ErrCode <> 0 Then TakingData = False : Exit Function
             System.Windows.Forms.Application.DoEvents()
             ' Only the last DataBits characters of the readback are kept as the sample.
             ddcData(DataPoint).Ydat(ChipNumber) = BIN2DEC(VB.Right(LastFunction.ErrMessage, DataBits), True)
@@ -380,7 +380,7 @@ Partial Module DataManagement
         ' in version 3.0 firmware automatically detects the end of a data
         ' stream being sent back to the PC, so we don't need it.
 
-        If LastFunction.ErrCode <> 0 Then Exit Function
+        If LastFunction.ErrCode <> 0 Then TakingData = False : Exit Function
 
         'Sort the data out to the right channel so it comes out properly...
 
@@ -420,7 +420,7 @@ Partial Module DataManagement
         SaveDataToFile.ErrMessage = "error on function entry"
         SaveDataToFile.FunctionName = "DataManagement.SaveDataToFile()"
 
-        Main_Renamed.SaveFileDialog1.ShowDialog()
+        If Main_Renamed.SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Function
         DataFile = Main_Renamed.SaveFileDialog1.FileName
 
         On Error GoTo ErrHandler
@@ -470,6 +470,7 @@ ErrHandler:
         ' On the error path ErrCode stays -1, and the error text is shown to the user instead of
         ' returned.
         ErrMsg = GetErrMsgTxt(Err.Number)
+        FileClose(1)
         Main_Renamed.MainStatusBar.Items(1).Text = "Error Saving Data"
         MsgBox(ErrMsg)
         Exit Function

@@ -109,6 +109,9 @@ Public Class DataTests
             Assert.Equal("Data Loaded.", Ui.Status)
             Assert.Equal(sets, held())
             Assert.Equal(summary, shown())
+            IO.File.Delete(file)
+            Ui.Fire(Ui.Main, "DataSave_Click")
+            Assert.False(IO.File.Exists(file), "a cancelled Save Data wrote the last file again")
         Finally
             Ui.Run(Sub()
                        Ui.Main.UseGraph.Checked = True
