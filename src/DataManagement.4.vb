@@ -22,9 +22,9 @@ Partial Module DataManagement
 
         ' Nothing else assigns the result, so the return value is always 0.
         MainFileSaveSummaryData = 0
-        ' Any failing statement jumps to DataSaveErr, which shows a message and resumes at the
-        ' following statement. So one bad control loses only its own line and the rest of the file
-        ' is still written.
+        ' Apart from opening the file, any failing statement jumps to DataSaveErr, which shows a
+        ' message and resumes at the following statement. So one bad control loses only its own
+        ' line and the rest of the file is still written.
         On Error GoTo DataSaveErr
         Main_Renamed.SaveFileDialog1.Filter = "(*.csv)|*.csv|(*.tab)|*.tab|(*.*)|*.*"
         Main_Renamed.SaveFileDialog1.Title = "Save Summary Data as..."
@@ -36,7 +36,9 @@ Partial Module DataManagement
             Main_Renamed.SaveFileDialog1.InitialDirectory = GlobalVars.InitialWorkingDir
         End If
         Main_Renamed.SaveFileDialog1.FileName = "SummaryData.csv"
-        Main_Renamed.SaveFileDialog1.ShowDialog()
+        If Main_Renamed.SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+            Exit Function
+        End If
         ' The save dialog leaves the current directory on the chosen folder. Passing it back
         ' through the ByRef FilePath makes the next save start there.
         InitialWorkingDir = CurDir()
@@ -53,7 +55,14 @@ Partial Module DataManagement
         End If
 
         'Start writing data to a file
+        On Error Resume Next
         FileOpen(1, Main_Renamed.SaveFileDialog1.FileName, OpenMode.Output)
+        If Err.Number <> 0 Then
+            Main_Renamed.MainStatusBar.Items(0).Text = "Error Saving Data"
+            MsgBox(GetErrMsgTxt(Err.Number))
+            Exit Function
+        End If
+        On Error GoTo DataSaveErr
 
         ' Each combo must have a selection. Otherwise ToString fails, the handler reports it, and
         ' that row is left out of the file.

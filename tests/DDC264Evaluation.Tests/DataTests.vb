@@ -221,6 +221,8 @@ Public Class DataTests
                            Assert.Equal((y.Average() - 4096) / (2 ^ 20 - 4097) * 1000000.0, CDbl(f(12)), 0.000001)
                        Next
                    End Sub)
+            Ui.Fire(Ui.Main, "SaveSummaryData_Click")
+            Assert.False(IO.File.Exists(Path.Combine(CurDir(), "SummaryData.csv")), "a cancelled Save Summary wrote its default file")
         Finally
             GlobalVars.InitialWorkingDir = dir
             IO.File.Delete(file)
