@@ -11,7 +11,7 @@ Public Class FreqSweep
         If Not HP33120A01Obj.Initialized Then Exit Sub
         ' Fixed steps stop before the end value: defaults 100, 100, 1000 give 100 to 900 Hz.
         If LogTest.Checked = False Then
-            While (j < EndFreq)
+            While (j < EndFreq AndAlso IncrFreq > 0)
                 Instruments.FreqText.Text = j
                 Instruments.HP33120ASet_Click(sender, e)
                 ' The frequency becomes the unit number, so each saved capture is labelled with
@@ -39,16 +39,16 @@ Public Class FreqSweep
                 ElseIf j < 0.1 Then
                     j = j + 0.01
                     FreqStep.Text = "0.01"
-                ElseIf j < 1.01 Then
+                ElseIf j < 1.0 Then
                     j = j + 0.1
                     FreqStep.Text = "0.1"
-                ElseIf j < 10.01 Then
+                ElseIf j < 10.0 Then
                     j = j + 1
                     FreqStep.Text = "1"
-                ElseIf j < 100.01 Then
+                ElseIf j < 100.0 Then
                     j = j + 10
                     FreqStep.Text = "10"
-                ElseIf j < 1000.01 Then
+                ElseIf j < 1000.0 Then
                     j = j + 100
                     FreqStep.Text = "100"
                 ElseIf j < 10000.0 Then
@@ -65,6 +65,8 @@ Public Class FreqSweep
                     FreqStep.Text = "1000000"
                 Else : Exit While
                 End If
+                ' Rounding to the smallest step keeps sums such as 0.1 + ... + 0.1 on the decade.
+                j = Math.Round(j, 4)
             End While
         End If
 

@@ -199,6 +199,14 @@ Public Class FormTests
             Assert.Equal(2, rows.Length)
             Assert.StartsWith("Unit #,", rows(0))
             Assert.StartsWith("100,", rows(1))
+
+            ' A log sweep from a decade value steps by that decade.
+            Ui.Run(Sub()
+                       f.LogTest.Checked = True
+                       f.FreqEnd.Text = "300"
+                   End Sub)
+            Ui.Click(f.RunFreqSweepTest)
+            Assert.Equal({"100", "200", "300"}, File.ReadAllLines(csv).Skip(2).Select(Function(r) r.Split(","c)(0)))
         Finally
             Ui.Click(gen.HP33120ALocal)
             Ui.Run(Sub()
