@@ -55,9 +55,10 @@ Module GPIBf
         ' fast the message pump spins.
         TimeOutCounter = TimeOutLoops
 
-        ' The only way out of this loop is Timer.Enabled turning False, which then sets RetVal to
-        ' 0. Application.DoEvents lets the timer's Tick run on the UI thread. Other UI events also
-        ' run during the wait, so handlers can re-enter these instrument routines mid-sequence.
+        ' The loop ends when Timer.Enabled turns False, which then sets RetVal to 0, or when the
+        ' loop count runs out, which gives -2. Application.DoEvents lets the timer's Tick run on the
+        ' UI thread. Other UI events also run during the wait, so handlers can re-enter these
+        ' instrument routines mid-sequence.
         Do While True
 
             If TimeOutLoops > 0 And TimeOutCounter > 0 Then
@@ -75,6 +76,8 @@ Module GPIBf
 
             If TimeOutLoops > 0 And TimeOutCounter <= 0 Then
                 RetVal = -2
+                Instruments.Timer.Enabled = False
+                Exit Do
             End If
 
 
@@ -108,9 +111,13 @@ Module GPIBf
             'name cursor as wait
             Cursor.Current = Cursors.WaitCursor
 
-            ' Each unit owns one module-level Device. Calling again replaces the reference without
-            ' disposing the previous Device.
+            ' Each unit owns one module-level Device. Calling again disposes the previous Device
+            ' before replacing the reference.
             If CalvirelNum = 1 Then
+                If Calvirel01Obj.Initialized Then
+                    Calvirel01.Dispose()
+                    Calvirel01Obj.Initialized = False
+                End If
 
                 Calvirel01 = New NationalInstruments.NI4882.Device(GPIBBoardIdNumber, currentPrimaryAddress, currentSecondaryAddress)
                 DirectCast(Calvirel01, MarshalByRefObject).InitializeLifetimeService()
@@ -124,6 +131,10 @@ Module GPIBf
 
                 RetVal = 1
             ElseIf CalvirelNum = 2 Then
+                If Calvirel02Obj.Initialized Then
+                    Calvirel02.Dispose()
+                    Calvirel02Obj.Initialized = False
+                End If
                 Calvirel02 = New NationalInstruments.NI4882.Device(GPIBBoardIdNumber, currentPrimaryAddress, currentSecondaryAddress)
                 DirectCast(Calvirel02, MarshalByRefObject).InitializeLifetimeService()
                 Calvirel02.Clear()
@@ -329,6 +340,7 @@ Module GPIBf
             Cursor.Current = Cursors.WaitCursor
 
             If HP3458ANum = 1 Then
+                If HP3458A01Obj.Initialized Then HP3458A01.Dispose() : HP3458A01Obj.Initialized = False
                 HP3458A01 = New NationalInstruments.NI4882.Device(GPIBBoardIdNumber, currentPrimaryAddress, currentSecondaryAddress)
                 DirectCast(HP3458A01, MarshalByRefObject).InitializeLifetimeService()
                 HP3458A01.Clear()
@@ -394,6 +406,7 @@ Module GPIBf
         ' Only DCV and DCI are accepted; any other selection returns ERRORVAL without sending
         ' anything to the meter.
         Dim MyStr As String = ""
+        Dim WritesDone As Int32 = 0
 
         'Default to error
         HP3458ASelectParm = HP3458A_select.ERRORVAL
@@ -431,19 +444,19 @@ Module GPIBf
                     MyStr = "TRIG AUTO"
             End Select
             ' A failed write is swallowed and the loop moves to the next command. The result is
-            ' DCV or DCI only if the final TRIG AUTO write succeeds, even when an earlier step
-            ' failed.
+            ' DCV or DCI only if every write, including the final TRIG AUTO, succeeds.
             Try
                 'name cursor as wait
                 Cursor.Current = Cursors.WaitCursor
                 If HP3458ANum = 1 Then
                     HP3458A01.Write(MyStr)
+                    WritesDone = WritesDone + 1
 
-                    If Index = 7 And Parm = HP3458A_select.DCV Then
+                    If Index = 7 And WritesDone = 7 And Parm = HP3458A_select.DCV Then
                         HP3458ASelectParm = HP3458A_select.DCV
                         HP3458A01Obj.Selection = HP3458A_select.DCV
                     End If
-                    If Index = 7 And Parm = HP3458A_select.DCI Then
+                    If Index = 7 And WritesDone = 7 And Parm = HP3458A_select.DCI Then
                         HP3458ASelectParm = HP3458A_select.DCI
                         HP3458A01Obj.Selection = HP3458A_select.DCI
                     End If
@@ -577,6 +590,7 @@ Module GPIBf
             Cursor.Current = Cursors.WaitCursor
 
             If HPE3631ANum = 1 Then
+                If HPE3631A01Obj.Initialized Then HPE3631A01.Dispose() : HPE3631A01Obj.Initialized = False
                 HPE3631A01 = New NationalInstruments.NI4882.Device(GPIBBoardIdNumber, currentPrimaryAddress, currentSecondaryAddress)
                 DirectCast(HPE3631A01, MarshalByRefObject).InitializeLifetimeService()
                 HPE3631A01.Clear()
@@ -584,6 +598,7 @@ Module GPIBf
                 HPE3631A01Obj.Initialized = True
                 RetVal = 0
             ElseIf HPE3631ANum = 2 Then
+                If HPE3631A02Obj.Initialized Then HPE3631A02.Dispose() : HPE3631A02Obj.Initialized = False
                 HPE3631A02 = New NationalInstruments.NI4882.Device(GPIBBoardIdNumber, currentPrimaryAddress, currentSecondaryAddress)
                 DirectCast(HPE3631A02, MarshalByRefObject).InitializeLifetimeService()
                 HPE3631A02.Clear()
@@ -1223,6 +1238,7 @@ Module GPIBf
             Cursor.Current = Cursors.WaitCursor
 
             If HP33120ANum = 1 Then
+                If HP33120A01Obj.Initialized Then HP33120A01.Dispose() : HP33120A01Obj.Initialized = False
                 HP33120A01 = New NationalInstruments.NI4882.Device(GPIBBoardIdNumber, currentPrimaryAddress, currentSecondaryAddress)
                 DirectCast(HP33120A01, MarshalByRefObject).InitializeLifetimeService()
                 HP33120A01.Clear()
@@ -1302,6 +1318,16 @@ Module GPIBf
             msgstr = msgstr & "SIN "
         ElseIf Waveform = 1 Then 'square
             msgstr = msgstr & "SQU "
+        ElseIf Waveform = 2 Then
+            msgstr = msgstr & "TRI "
+        ElseIf Waveform = 3 Then
+            msgstr = msgstr & "RAMP "
+        ElseIf Waveform = 4 Then
+            msgstr = msgstr & "NOIS "
+        ElseIf Waveform = 5 Then
+            msgstr = msgstr & "DC "
+        ElseIf Waveform = 6 Then
+            msgstr = msgstr & "USER "
         End If
 
 
