@@ -135,7 +135,7 @@ Module GPIBfunctions
         End If
 
         ' Error check the set voltage 
-        ReadBuf = " "
+        ReadBuf = Space(Len(WrtBuf))
         VBIB32.ibrd(KHNum.Device, ReadBuf)
 
         If ((GlobalVars.ibsta And &H8000) <> 0) Then
@@ -360,7 +360,7 @@ Module GPIBfunctions
     '****************************************************************************/
     Public Function HP_34401A_Read(ByRef DMMANum As GlobalVars.HP34401AType) As Double
         ' Returns 0, the Double default, and leaves Data unchanged if the handle is -1 or the
-        ' clear or a write fails.
+        ' clear, a write or the read fails.
         Dim Result As Double
         Dim ErrReturn As Short 'return an error flag
         Dim WrtCmd As String = "" 'Write Command Buffer
@@ -394,6 +394,10 @@ Module GPIBfunctions
         '  Read value (18 characters) 
         ReadBuf = Space(18) 'count = 18
         VBIB32.ibrd(DMMANum.Device, ReadBuf)
+        If ((GlobalVars.ibsta And &H8000) <> 0) Then
+            MsgBox("Error reading HP34401A at address " & DMMANum.GPIBAddress & "!", MsgBoxStyle.Critical)
+            Exit Function
+        End If
         ' An all-blank buffer is treated as over range and replaced by 999999, because CDbl of
         ' blanks would throw. Any other non-numeric reply still makes CDbl throw.
         If ReadBuf = "                  " Then 'over range
@@ -477,25 +481,25 @@ Module GPIBfunctions
         '  Set DC Resolution (DCRES) 
         If Resolution = 1 Then
             WrtCmd = "DCRES " & "HIGH"
-        End If
-        VBIB32.ibwrt(HP3245Anum.Device, WrtCmd)
-        If (GlobalVars.ibsta And &H8000) Then
-            MsgBox("Error setting up DC RESOLUTION of HP_3245A at address " & HP3245Anum.GPIBAddress & "!", MsgBoxStyle.Critical)
-            Return Result
+            VBIB32.ibwrt(HP3245Anum.Device, WrtCmd)
+            If (GlobalVars.ibsta And &H8000) Then
+                MsgBox("Error setting up DC RESOLUTION of HP_3245A at address " & HP3245Anum.GPIBAddress & "!", MsgBoxStyle.Critical)
+                Return Result
+            End If
         End If
         ' Set Delay
         If Delay >= 0 Then
             ' Example: 0.04 sends "DELAY 0.04", while 0.125 is rounded to "DELAY 0.13".
             WrtCmd = "DELAY " & VB6.Format(Delay, "0.0#")
-        End If
-        VBIB32.ibwrt(HP3245Anum.Device, WrtCmd)
-        If (GlobalVars.ibsta And &H8000) Then
-            MsgBox("Error setting up DELAY of HP_3245A at address " & HP3245Anum.GPIBAddress & "!", MsgBoxStyle.Critical)
-            Return Result
+            VBIB32.ibwrt(HP3245Anum.Device, WrtCmd)
+            If (GlobalVars.ibsta And &H8000) Then
+                MsgBox("Error setting up DELAY of HP_3245A at address " & HP3245Anum.GPIBAddress & "!", MsgBoxStyle.Critical)
+                Return Result
+            End If
         End If
 
         '  Set Autorange
-        If Range = 1 Then
+        If Autorange Then
             WrtCmd = "ARANGE ON"
         Else
             WrtCmd = "ARANGE OFF"
@@ -509,21 +513,21 @@ Module GPIBfunctions
         '  Set Range
         If Range = 1 Then
             WrtCmd = "RANGE AUTO"
-        End If
-        VBIB32.ibwrt(HP3245Anum.Device, WrtCmd)
-        If (GlobalVars.ibsta And &H8000) Then
-            MsgBox("Error setting up RANGE of HP_3245A at address " & HP3245Anum.GPIBAddress & "!", MsgBoxStyle.Critical)
-            Return Result
+            VBIB32.ibwrt(HP3245Anum.Device, WrtCmd)
+            If (GlobalVars.ibsta And &H8000) Then
+                MsgBox("Error setting up RANGE of HP_3245A at address " & HP3245Anum.GPIBAddress & "!", MsgBoxStyle.Critical)
+                Return Result
+            End If
         End If
         '  Set Output Impedance 
         If OutputImpedance = 0 Or OutputImpedance = 50 Then
             WrtCmd = "IMP " & VB6.Format(OutputImpedance, "#0")
-        End If
 
-        VBIB32.ibwrt(HP3245Anum.Device, WrtCmd)
-        If (GlobalVars.ibsta And &H8000) Then
-            MsgBox("Error setting up OutputImpedance of HP_3245A at address " & HP3245Anum.GPIBAddress & "!", MsgBoxStyle.Critical)
-            Return Result
+            VBIB32.ibwrt(HP3245Anum.Device, WrtCmd)
+            If (GlobalVars.ibsta And &H8000) Then
+                MsgBox("Error setting up OutputImpedance of HP_3245A at address " & HP3245Anum.GPIBAddress & "!", MsgBoxStyle.Critical)
+                Return Result
+            End If
         End If
         '  Save new information in the data buffer 
         HP3245Anum.Resolution = Resolution
