@@ -251,7 +251,7 @@ End_XLCl2Rng:
             Case 999 : ErrMessage = "Error 999: Stop statement encountered"
             Case 32755 : ErrMessage = "Error 32755: Load data cancelled ???"
             Case 32768 : ErrMessage = "Error 32768: Feature not yet implemented"
-            Case Else : ErrMessage = "Error " & Err.Number & ": Unknown error occurred"
+            Case Else : ErrMessage = "Error " & ErrNum & ": Unknown error occurred"
         End Select
         GetErrMsgTxt = ErrMessage
 ErrHandler_Exit:
