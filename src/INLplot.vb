@@ -227,6 +227,8 @@ Partial Friend Class INLplot
         ZGINL1.GraphPane.XAxis.Scale.MaxAuto = False
         ZGINL1.GraphPane.YAxis.Scale.MinAuto = True
         ZGINL1.GraphPane.YAxis.Scale.MaxAuto = True
+        Xmin1.Text = ""
+        Xmax1.Text = ""
         ' Redraw runs first so AxisChange computes the auto Y range. Populate then shows it and
         ' locks all four limits, so Y stays fixed on later redraws.
         Redraw1_Click(sender, e)
@@ -243,6 +245,8 @@ Partial Friend Class INLplot
         ZGINL2.GraphPane.XAxis.Scale.MaxAuto = False
         ZGINL2.GraphPane.YAxis.Scale.MinAuto = True
         ZGINL2.GraphPane.YAxis.Scale.MaxAuto = True
+        Xmin2.Text = ""
+        Xmax2.Text = ""
         Redraw2_Click(sender, e)
         Populate2_Click(sender, e)
     End Sub
