@@ -43,7 +43,9 @@ Public Class LoopControls
         SaveFileDialog1.DefaultExt = "csv"
         SaveFileDialog1.InitialDirectory = InitialWorkingDir
         SaveFileDialog1.FileName = "LoopData"
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+            Exit Sub
+        End If
         SaveFileText.Text = SaveFileDialog1.FileName
         ' SaveFileDialog leaves the current directory at the chosen folder unless RestoreDirectory
         ' is set. CurDir() then holds that folder for the next dialog.
@@ -122,7 +124,7 @@ ErrHandler:
         CntStep1 = Int(Val(StepCONVText.Text))
         CntStop1 = Int(Val(EndCONVText.Text))
 
-        If LoopCONV.Checked Then
+        If LoopCONV.Checked And CntStep1 <> 0 Then
             ' The count fields are set before WriteRegs_Click on each pass. TakeAndPlot and
             ' AddDataRow follow in that order, so each row matches the value just written.
             For ConvValue = Cnt1 To CntStop1 Step CntStep1
@@ -139,7 +141,7 @@ ErrHandler:
                 AddDataRow(SaveFileText.Text, SaveDataRow)
 
 
-                If ConvValue + CntStep1 > CntStop1 Then
+                If CntStep1 > 0 And ConvValue + CntStep1 > CntStop1 Then
                     Exit For
                 End If
             Next ConvValue

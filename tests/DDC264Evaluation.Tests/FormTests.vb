@@ -145,7 +145,7 @@ Public Class FormTests
         Dim dir = NewTempDir()
         Dim csv = Path.Combine(dir, "loop.csv")
         Dim m = Ui.Main
-        Dim fields As Control() = {m.ConvLowInt, m.ConvHighInt, m.Bit0Text, m.Bit1Text, m.Bit2Text, m.Bit9Text, m.Bit10Text, m.Bit11Text}
+        Dim fields As Control() = {m.ConvLowInt, m.ConvHighInt, m.Bit0Text, m.Bit1Text, m.Bit2Text, m.Bit9Text, m.Bit10Text, m.Bit11Text, m.nDvalidRead}
         Dim before = Texts(fields)
         Dim workingDir = InitialWorkingDir
         Ui.Click(Ui.Run(Function() m.RefreshAllButton))
@@ -171,6 +171,13 @@ Public Class FormTests
             Assert.Empty(Ui.Click(f.DoRangeNoiseSweep))
             Assert.Equal(5 + 1 + 8, File.ReadAllLines(csv).Length)
             Assert.Equal("1,1,0", Ui.Run(Function() m.Bit2Text.Text & "," & m.Bit1Text.Text & "," & m.Bit0Text.Text))
+
+            ' A descending sweep adds a header and a row for each value down to its end; 64 reads keep
+            ' it short.
+            SetTexts({f.StartCONVText, f.StepCONVText, f.EndCONVText, m.nDvalidRead}, {"1620", "-10", "1600", "64"})
+            Assert.Empty(Ui.Click(f.StartLoopTest))
+            Dim low = Array.IndexOf(rows(0), "CONV Low Int")
+            Assert.Equal({" 1620", " 1610", " 1600"}, File.ReadAllLines(csv).Skip(5 + 1 + 8 + 1).Select(Function(r) r.Split(","c)(low)))
         Finally
             Ui.Run(Sub() f.Close())
             SetTexts(fields, before)
