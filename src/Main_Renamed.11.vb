@@ -19,7 +19,7 @@ Partial Friend Class Main_Renamed
 		
 		
 		' SelectedIndex is -1 when nothing is selected, and restoring -1 later clears the
-		' selection. The saved value is put back only after both USB sends succeed.
+		' selection. The saved value is put back whether or not the USB sends succeed.
 		storeconv = ConvConfigCombo.SelectedIndex
 		' The configuration is written with conversion setting 2 applied. The user's choice is
 		' restored afterwards.
@@ -153,12 +153,17 @@ Partial Friend Class Main_Renamed
 				MainStatusBar.Items.Item(1).Text = "Done reading CFG register"
 				MainStatusBar.Items.Item(1).Text = "Wrote Config Register Data"
 			Else
-				' These early exits leave the combo at index 2, without restoring the saved
-				' setting.
+				' These early exits restore the saved setting and re-apply it to the board.
+				ConvConfigCombo.SelectedIndex = storeconv
+				WriteRegs_Click(eventSender, eventArgs)
+				Wait_Time(100)
 				MainStatusBar.Items.Item(1).Text = "Error Writing Config Register"
 				Exit Sub
 			End If
 		Else
+			ConvConfigCombo.SelectedIndex = storeconv
+			WriteRegs_Click(eventSender, eventArgs)
+			Wait_Time(100)
 			MainStatusBar.Items.Item(1).Text = "Error Writing Config Register"
 			Exit Sub
 		End If
