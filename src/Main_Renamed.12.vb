@@ -18,8 +18,8 @@ Partial Friend Class Main_Renamed
         Dim temp As Short
         Dim Value As Double
         Dim SaveDisplay As Short
-        ' Index 2 is forced while WriteRegs_Click runs. The user's selection is put back only on
-        ' the success path.
+        ' Index 2 is forced while WriteRegs_Click runs. The user's selection is put back on both
+        ' the success and error paths.
         SaveDisplay = ConvConfigCombo.SelectedIndex
         ConvConfigCombo.SelectedIndex = 2
         WriteRegs_Click(eventSender, eventArgs)
@@ -65,7 +65,7 @@ Partial Friend Class Main_Renamed
             INT2HEXbyte(temp, TMGoodValue)
             IOString = IOString & "12" & TMGoodValue & " "
             IOString = IOString & "11" & "01 1100 "
-            TMInput = TMInput & CStr(VB6.Format(Int(Val(Bit13Text.Text)), "0"))
+            TMInput = TMInput & CStr(VB6.Format(Int(Val(Bit12Text.Text)), "0"))
         End If
         Dim ND1 As Short
         Dim ND2 As Short
@@ -468,9 +468,12 @@ Partial Friend Class Main_Renamed
         MainStatusBar.Items.Item(1).Text = "Done reading CFG register"
         MainStatusBar.Items.Item(1).Text = "Wrote Config Register Data"
         Exit Sub
-' Any failed send or rejected packet jumps here. This exit skips the closing 1A00 command and
-' leaves ConvConfigCombo at index 2.
+' Any failed send or rejected packet jumps here. This exit sends the closing 1A00 command and
+' puts the saved combo selection back.
 WriteConfigError:
+        Status = SendCommandToUSB("0000 0000 0000 1B00 1A00 D000")
+        ConvConfigCombo.SelectedIndex = SaveDisplay
+        WriteRegs_Click(eventSender, eventArgs)
         MainStatusBar.Items.Item(1).Text = "Error Writing Config Register"
     End Sub
 End Class

@@ -119,7 +119,7 @@ Public Class RegisterTests
         Try
             Ui.Fire(Ui.Main, "WriteVerfCFG_Click")
             Assert.Equal("Error Writing Config Register", Ui.Status)
-            Assert.Equal(2, Ui.Run(Function() Ui.Main.ConvConfigCombo.SelectedIndex))
+            Assert.Equal(0, Ui.Run(Function() Ui.Main.ConvConfigCombo.SelectedIndex))
         Finally
             Ui.Run(Sub()
                        USBmod.USBdev = 0
