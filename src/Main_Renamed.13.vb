@@ -547,7 +547,7 @@ SplitWordDone:
         If Card_Read = "No Card" Then
             GoTo SkipCfgCorrect
 
-        ElseIf Card_Read = "DDC216 (revB die) TQFP Daughter Card" Then
+        ElseIf Card_Read = "DDC216 (revB die) TQFP Daughter Card (Internal)" Then
             DieIDText.Text = "T" & BinStr3
             Indx = 11
             Do While Indx >= 0
