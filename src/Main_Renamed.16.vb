@@ -80,7 +80,7 @@ Partial Friend Class Main_Renamed
             ybits = Val(Bit11Text.Text) * 4 + Val(Bit10Text.Text) * 2 + Val(Bit9Text.Text)
             LastFunction = CalcDDCDataInfo(sT, Y, ybits, ddcData(0).Ybits, False)
         End If
-        If LastFunction.ErrCode <> 0 Then GoTo DoneErr
+        If LastFunction.ErrCode <> 0 Then GoTo TakeDataError
 
         If _ScaleOption_0.Checked Then
             sT = ScaleType.RawIntegerCodes
