@@ -237,7 +237,7 @@ Partial Friend Class Main_Renamed
 
 
         'Set the curves
-        If ((CONVLow + CONVHigh) >= 50000) Then
+        If ((CONVLow + CONVHigh) > 20000) Then
             LabelCurveCLKanalog = ZGfosM.GraphPane.AddCurve("CLK (Not completely populated)", ySignalsMaster, Color.Purple)
         Else
             LabelCurveCLKanalog = ZGfosM.GraphPane.AddCurve("CLK", ySignalsMaster, Color.Purple)
