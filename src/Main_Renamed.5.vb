@@ -356,6 +356,14 @@ Partial Friend Class Main_Renamed
 
     End Sub
 
+    ' Tab that was selected before the resize layout ran.
+    Private SavedTabIndex As Integer = 0
+
+    Protected Overrides Sub OnResize(ByVal e As EventArgs)
+        SavedTabIndex = MainTab.SelectedIndex
+        MyBase.OnResize(e)
+    End Sub
+
     Public Sub Main_Resize(ByVal eventSender As System.Object, ByVal eventArgs As EventArgs) Handles Me.Resize
         '
         ' For some reason when the main window is resized, the tab control auto
@@ -366,7 +374,7 @@ Partial Friend Class Main_Renamed
 
         ' Short holds the index after an implicit narrowing, which Option Strict Off allows. A tab
         ' count stays far below its limit.
-        SelectedTabIndex = MainTab.SelectedIndex
+        SelectedTabIndex = SavedTabIndex
         MainTab.SelectedIndex = SelectedTabIndex
     End Sub
 
