@@ -115,6 +115,8 @@ Partial Friend Class Main_Renamed ' Main form code for DDC 264 Evaluation Progra
     ' Modes 0 and 1 get the wait-time limit checks and the suggested waits. Any other index,
     ' including -1 for no selection, takes the Else branch and only restores the label colors.
     If NonContSel.SelectedIndex = 1 Or NonContSel.SelectedIndex = 0 Then
+      ConvLowWaitLbl.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
+      ConvHighWaitLbl.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
       'do not allow for very long convert times
       If Val(CONVLowWait.Text) > 1551 Then ConvLowWaitLbl.ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
       If Val(CONVHighWait.Text) > 1551 Then ConvHighWaitLbl.ForeColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
