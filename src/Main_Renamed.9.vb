@@ -203,6 +203,7 @@ Partial Friend Class Main_Renamed
             MidData8 = volthigh16
             LoData8 = voltlow16
         Else
+            nDvalidRead.Text = "2097152"
             HiData16 = 32
             MidData8 = 0
             LoData8 = 0
