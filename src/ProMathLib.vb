@@ -71,7 +71,7 @@ Partial Module ProMathLib
                 Case Else
                     byt(i) = "0"
             End Select
-            s = s + byt(i)
+            s = byt(i) + s
         Next i
         b2h = s
 
