@@ -437,7 +437,7 @@ ErrExit:  'general error handling
             DataTypeString = DataTypeString & "Integer" & ","
         End If
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit15Text.Text) & ","
+            If Main_Renamed.Bit15V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit15Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -447,7 +447,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit14Text.Text) & ","
+            If Main_Renamed.Bit14V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit14Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -457,7 +457,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit13Text.Text) & ","
+            If Main_Renamed.Bit13V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit13Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -467,7 +467,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit12Text.Text) & ","
+            If Main_Renamed.Bit12V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit12Text.Text) & ","
 
         Next i
         '/////////////////////
@@ -478,7 +478,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit11Text.Text) & ","
+            If Main_Renamed.Bit11V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit11Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -488,7 +488,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit10Text.Text) & ","
+            If Main_Renamed.Bit10V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit10Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -498,7 +498,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit9Text.Text) & ","
+            If Main_Renamed.Bit9V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit9Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -508,7 +508,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit8Text.Text) & ","
+            If Main_Renamed.Bit8V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit8Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -518,7 +518,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit7Text.Text) & ","
+            If Main_Renamed.Bit7V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit7Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -528,7 +528,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit6Text.Text) & ","
+            If Main_Renamed.Bit6V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit6Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -538,7 +538,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit5Text.Text) & ","
+            If Main_Renamed.Bit5V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit5Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -548,7 +548,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit4Text.Text) & ","
+            If Main_Renamed.Bit4V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit4Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -558,7 +558,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit3Text.Text) & ","
+            If Main_Renamed.Bit3V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit3Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -568,7 +568,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit2Text.Text) & ","
+            If Main_Renamed.Bit2V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit2Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -578,7 +578,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit1Text.Text) & ","
+            If Main_Renamed.Bit1V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit1Text.Text) & ","
         Next i
         '/////////////////////
         'Add Titles and DataTypes
@@ -588,7 +588,7 @@ ErrExit:  'general error handling
         End If
         'Add Data
         For i = 0 To DSCount - 1
-            DataString(i) = DataString(i) & CInt(Main_Renamed.Bit0Text.Text) & ","
+            If Main_Renamed.Bit0V Then DataString(i) = DataString(i) & CInt(Main_Renamed.Bit0Text.Text) & ","
         Next i
         '/////////////////////
         Return 0
@@ -671,7 +671,7 @@ ErrExit:  'general error handling
             ElseIf j = 7 Then
                 DataString(i) = DataString(i) & "TM7 - SREG Mode" & ","
             Else
-                DataString(i) = DataString(i) & "TM" & j & " - " & "Unknown"
+                DataString(i) = DataString(i) & "TM" & j & " - " & "Unknown" & ","
             End If
         Next i
         '/////////////////////
@@ -1015,7 +1015,7 @@ CleanUp:
         Dim i As Integer
         Dim Err As Integer
         Err = -1
-        For i = 0 To SFDS.SFC.Length - 2
+        For i = 0 To SFDS.SFC.Length - 1
             SFDS.SFC(i).SH_TestName = ""
             SFDS.SFC(i).SH_Date = ""
             SFDS.SFC(i).SH_Time = ""
@@ -1672,9 +1672,9 @@ ErrExit:  'general error handling
 
         Err = -1
         'begin filling SFDS at StartRow
-        If StartRow + DataManagement.NumDataSets - 1 > SFDS.SFC.Length Then
+        If StartRow + DataManagement.NumDataSets - 1 > SFDS.SFC.Length - 1 Then
             ' For example, with 512 elements and 512 data sets, StartRow 0 passes the check and
-            ' StartRow 2 does not.
+            ' StartRow 1 does not.
             Return Err 'startrow plus numdatasets must be less than the end of SFDS
         End If
         'Fill in data for each row
@@ -1748,7 +1748,7 @@ ErrExit:  'general error handling
 
         Err = -1
         'begin filling SFDS at StartRow
-        If StartRow + DataManagement.NumDataSets - 1 > SFDS.SFC.Length Then
+        If StartRow + DataManagement.NumDataSets - 1 > SFDS.SFC.Length - 1 Then
             Return Err 'startrow plus numdatasets must be less than the end of SFDS
         End If
         'Fill in data for each row
