@@ -105,6 +105,8 @@ Public Class SpotfireFeatures
         ' A nonzero result is a failure. The jump skips the reset below, so NewSpotfireFile stays
         ' True and the file is not marked active.
         If Spotfire.StartNewSpotfireFile(Spotfire.SpotfireFileString, Spotfire.DataFileType.CSV) <> 0 Then
+            SpotfireText.Text = ""
+            MsgBox("Could not create the Spotfire output file.", MsgBoxStyle.Exclamation)
             GoTo ErrorOut
         End If
 
@@ -115,6 +117,10 @@ Public Class SpotfireFeatures
 
         Exit Sub
 ErrorOut:
+        If Err.Number <> 0 Then
+            SpotfireText.Text = ""
+            MsgBox("Could not create the Spotfire output file: " & Err.Description, MsgBoxStyle.Exclamation)
+        End If
         NewSpotfireOutputFile.Enabled = True
         System.Windows.Forms.Application.DoEvents()
     End Sub
