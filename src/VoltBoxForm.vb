@@ -98,6 +98,7 @@ Friend Class VoltBoxForm
                         ValueBegin = Count
                     End If
                 Next Count
+                If ValueEnd < ValueBegin Then ValueEnd = Len(LineData)
                 ' The second tab-separated column is used. Example: "1<tab>2.5<tab>x" has tabs at
                 ' 2 and 6, giving "2.5<tab>", and Val stops at the tab to return 2.5. A line with
                 ' no tab gives 0.
@@ -130,7 +131,7 @@ Friend Class VoltBoxForm
             CDvColorOpen.FileName = "DataOutput.tab"
             CDvColorSave.FileName = "DataOutput.tab"
 
-            CDvColorSave.ShowDialog()
+            If CDvColorSave.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Err.Raise(32755)
             Filename = CDvColorSave.FileName
             File = Filename & "_"
             ' Cuts four characters, which assumes a ".tab" extension. Example: "DataOutput.tab"
@@ -188,6 +189,7 @@ Friend Class VoltBoxForm
 
 CancelledExit:
 
+            FileClose(2)
             CancelTest.Text = "Test Stopped."
 
             Exit Sub

@@ -68,7 +68,8 @@ Public Class FormTests
     Public Sub VoltboxConfiguresAndRunTestWritesOneTabFilePerVoltage()
         Dim dir = NewTempDir()
         Dim volts = Path.Combine(dir, "volts.txt")
-        File.WriteAllText(volts, "1" & vbTab & "1.5" & vbTab & vbCrLf & "2" & vbTab & "-0.25" & vbTab & vbCrLf)
+        ' The last line has one tab, as a two-column file without a trailing tab.
+        File.WriteAllText(volts, "1" & vbTab & "1.5" & vbTab & vbCrLf & "2" & vbTab & "-0.25" & vbTab & vbCrLf & "3" & vbTab & "0.5" & vbCrLf)
         Dim f = Open("VoltboxCommands_Click", Function() Forms.VoltBoxForm)
         Try
             Assert.Empty(Ui.Click(f.InitializeVoltbox))
@@ -86,9 +87,9 @@ Public Class FormTests
             Ui.Files.Enqueue(Path.Combine(dir, "out.tab"))
             Ui.Run(Sub() f.SettlingTimeText.Text = "0.001")
             Assert.Empty(Ui.Click(f.RunTest))
-            Assert.Equal({"out_000000_p1_500000.tab", "out_000001_n0_250000.tab"},
+            Assert.Equal({"out_000000_p1_500000.tab", "out_000001_n0_250000.tab", "out_000002_p0_500000.tab"},
                          Directory.GetFiles(dir, "*.tab").Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n))
-            Assert.Contains("step(2 of 2) applied -.25 and waited 0.001 seconds.", Items(f.StatusList).Last())
+            Assert.Contains("step(3 of 3) applied  .5 and waited 0.001 seconds.", Items(f.StatusList).Last())
         Finally
             Ui.Run(Sub() f.Close())
             Directory.Delete(dir, True)
