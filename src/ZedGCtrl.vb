@@ -476,7 +476,7 @@ Module ZedGCtrl
                 LSBs = 65536 - 257
             End If
 
-            If ddcData(PointCounter).Items = ddcData(PointCounter).Items Then
+            If ddcData(OtherDataSet).Items >= ddcData(PointCounter).Items Then
 
                 ' Get data from the selected channel and from the other channel. Investigate common points.
                 ReDim DummyString(0 To ddcData(PointCounter).Items)
@@ -516,7 +516,7 @@ Module ZedGCtrl
 
                 ' Address other curve.
                 NewCurve2 = GPane.AddCurve(ddcData(OtherDataSet).Name, LinePoints2, Color.DarkRed, SymbolType.Triangle)
-                NewCurve2.Symbol.Fill = New Fill(Color.DarkGreen)
+                NewCurve2.Symbol.Fill = New Fill(Color.DarkRed)
                 NewCurve2.Symbol.Size = 3
 
             Else
