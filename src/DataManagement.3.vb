@@ -29,7 +29,7 @@ Partial Module DataManagement
                 Main_Renamed.SaveFileDialog1.InitialDirectory = InitialWorkingDir
             End If
             Main_Renamed.SaveFileDialog1.FileName = "LoopData"
-            Main_Renamed.SaveFileDialog1.ShowDialog()
+            If Main_Renamed.SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Function
             FilePath = Main_Renamed.SaveFileDialog1.FileName
             '================= Retrieve and save current selected directory path as the initial directory path. =================
             InitialWorkingDir = CurDir()

@@ -94,7 +94,7 @@ Partial Friend Class Main_Renamed
         SaveFileDialog1.InitialDirectory = InitialWorkingDir
         SaveFileDialog1.DefaultExt = "csv"
         SaveFileDialog1.Filter = "(*.csv)|*.csv|(*.*)|*.*"
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         FileSpec = SaveFileDialog1.FileName
         ' CurDir is read after the dialog closes. This keeps whatever current directory the dialog
         ' left behind as the next starting folder.

@@ -297,7 +297,7 @@ Friend Class USBIO
 
         USBCDSave.Title = "Save File As"
         USBCDSave.InitialDirectory = "C" 'Set initial directory - displayed when dialog is initially launched.
-        USBCDSave.ShowDialog() 'This part actually launches the popup window so you can select/save file. When done it returns control to subroutine and puts additional info in USBCDSave structure
+        If USBCDSave.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub 'This part actually launches the popup window so you can select/save file. When done it returns control to subroutine and puts additional info in USBCDSave structure
         SaveFileName = USBCDSave.FileName
         FoundFile = Dir(SaveFileName)
 
