@@ -1314,19 +1314,19 @@ Module GPIBf
 
         Dim msgstr As String = "APPL:"
 
-        If Waveform = 0 Then
+        If Waveform = HP33120A_waveform.xSinusoid Then
             msgstr = msgstr & "SIN "
-        ElseIf Waveform = 1 Then 'square
+        ElseIf Waveform = HP33120A_waveform.xSquare Then 'square
             msgstr = msgstr & "SQU "
-        ElseIf Waveform = 2 Then
+        ElseIf Waveform = HP33120A_waveform.xTriangle Then
             msgstr = msgstr & "TRI "
-        ElseIf Waveform = 3 Then
+        ElseIf Waveform = HP33120A_waveform.xRamp Then
             msgstr = msgstr & "RAMP "
-        ElseIf Waveform = 4 Then
+        ElseIf Waveform = HP33120A_waveform.xNoise Then
             msgstr = msgstr & "NOIS "
-        ElseIf Waveform = 5 Then
+        ElseIf Waveform = HP33120A_waveform.xDC Then
             msgstr = msgstr & "DC "
-        ElseIf Waveform = 6 Then
+        ElseIf Waveform = HP33120A_waveform.xUser Then
             msgstr = msgstr & "USER "
         End If
 
