@@ -370,12 +370,7 @@ Partial Friend Class Main_Renamed
         '   selects the first tab.  This code will override that action and keep
         '   the correct tab selected.
         '
-        Dim SelectedTabIndex As Short
-
-        ' Short holds the index after an implicit narrowing, which Option Strict Off allows. A tab
-        ' count stays far below its limit.
-        SelectedTabIndex = SavedTabIndex
-        MainTab.SelectedIndex = SelectedTabIndex
+        MainTab.SelectedIndex = SavedTabIndex
     End Sub
 
     ''' <summary>
