@@ -44,28 +44,28 @@ Partial Friend Class Main_Renamed
             ' per bit in the same order, and the positional comparison depends on that order.
             IOString = IOString & "12" & TMGoodValue & " "
             IOString = IOString & "11" & "01 1100 "
-            TMInput = TMInput & CStr(VB6.Format(Int(Val(Bit15Text.Text)), "0"))
+            TMInput = TMInput & VB6.Format(Int(Val(Bit15Text.Text)), "0")
         End If
         If Bit14Text.Visible = True Then
             temp = Int(Val(Bit14Text.Text))
             INT2HEXbyte(temp, TMGoodValue)
             IOString = IOString & "12" & TMGoodValue & " "
             IOString = IOString & "11" & "01 1100 "
-            TMInput = TMInput & CStr(VB6.Format(Int(Val(Bit14Text.Text)), "0"))
+            TMInput = TMInput & VB6.Format(Int(Val(Bit14Text.Text)), "0")
         End If
         If Bit13Text.Visible = True Then
             temp = Int(Val(Bit13Text.Text))
             INT2HEXbyte(temp, TMGoodValue)
             IOString = IOString & "12" & TMGoodValue & " "
             IOString = IOString & "11" & "01 1100 "
-            TMInput = TMInput & CStr(VB6.Format(Int(Val(Bit13Text.Text)), "0"))
+            TMInput = TMInput & VB6.Format(Int(Val(Bit13Text.Text)), "0")
         End If
         If Bit12Text.Visible = True Then
             temp = Int(Val(Bit12Text.Text))
             INT2HEXbyte(temp, TMGoodValue)
             IOString = IOString & "12" & TMGoodValue & " "
             IOString = IOString & "11" & "01 1100 "
-            TMInput = TMInput & CStr(VB6.Format(Int(Val(Bit12Text.Text)), "0"))
+            TMInput = TMInput & VB6.Format(Int(Val(Bit12Text.Text)), "0")
         End If
         Dim ND1 As Short
         Dim ND2 As Short
@@ -79,45 +79,45 @@ Partial Friend Class Main_Renamed
         INT2HEXbyte(ND1, TMGoodValue)
         IOString = IOString & "12" & TMGoodValue & " "
         IOString = IOString & "11" & "01 1100 "
-        TMInput = TMInput & CStr(VB6.Format(ND1, "0"))
+        TMInput = TMInput & VB6.Format(ND1, "0")
         INT2HEXbyte(ND2, TMGoodValue)
         IOString = IOString & "12" & TMGoodValue & " "
         IOString = IOString & "11" & "01 1100 "
-        TMInput = TMInput & CStr(VB6.Format(ND2, "0"))
+        TMInput = TMInput & VB6.Format(ND2, "0")
         INT2HEXbyte(B0ND1, TMGoodValue)
         IOString = IOString & "12" & TMGoodValue & " "
         IOString = IOString & "11" & "01 1100 "
-        TMInput = TMInput & CStr(VB6.Format(B0ND1, "0"))
+        TMInput = TMInput & VB6.Format(B0ND1, "0")
         temp = Int(Val(Bit8Text.Text))
         INT2HEXbyte(temp, TMGoodValue)
         IOString = IOString & "12" & TMGoodValue & " "
         IOString = IOString & "11" & "01 1100 "
-        TMInput = TMInput & CStr(VB6.Format(Int(Val(Bit8Text.Text)), "0"))
+        TMInput = TMInput & VB6.Format(Int(Val(Bit8Text.Text)), "0")
         temp = Int(Val(Bit7Text.Text))
         INT2HEXbyte(temp, TMGoodValue)
         IOString = IOString & "12" & TMGoodValue & " "
         IOString = IOString & "11" & "01 1100 "
-        TMInput = TMInput & CStr(VB6.Format(Int(Val(Bit7Text.Text)), "0"))
+        TMInput = TMInput & VB6.Format(Int(Val(Bit7Text.Text)), "0")
         temp = Int(Val(Bit6Text.Text))
         INT2HEXbyte(temp, TMGoodValue)
         IOString = IOString & "12" & TMGoodValue & " "
         IOString = IOString & "11" & "01 1100 "
-        TMInput = TMInput & CStr(VB6.Format(Int(Val(Bit6Text.Text)), "0"))
+        TMInput = TMInput & VB6.Format(Int(Val(Bit6Text.Text)), "0")
         temp = Int(Val(Bit5Text.Text))
         INT2HEXbyte(temp, TMGoodValue)
         IOString = IOString & "12" & TMGoodValue & " "
         IOString = IOString & "11" & "01 1100 "
-        TMInput = TMInput & CStr(VB6.Format(Int(Val(Bit5Text.Text)), "0"))
+        TMInput = TMInput & VB6.Format(Int(Val(Bit5Text.Text)), "0")
         temp = Int(Val(Bit4Text.Text))
         INT2HEXbyte(temp, TMGoodValue)
         IOString = IOString & "12" & TMGoodValue & " "
         IOString = IOString & "11" & "01 1100 "
-        TMInput = TMInput & CStr(VB6.Format(Int(Val(Bit4Text.Text)), "0"))
+        TMInput = TMInput & VB6.Format(Int(Val(Bit4Text.Text)), "0")
         temp = Int(Val(Bit3Text.Text))
         INT2HEXbyte(temp, TMGoodValue)
         IOString = IOString & "12" & TMGoodValue & " "
         IOString = IOString & "11" & "01 1100 "
-        TMInput = TMInput & CStr(VB6.Format(Int(Val(Bit3Text.Text)), "0"))
+        TMInput = TMInput & VB6.Format(Int(Val(Bit3Text.Text)), "0")
         Dim B2 As Short
         Dim B1 As Short
         Dim B0 As Short
@@ -129,15 +129,15 @@ Partial Friend Class Main_Renamed
         INT2HEXbyte(B2, TMGoodValue)
         IOString = IOString & "12" & TMGoodValue & " "
         IOString = IOString & "11" & "01 1100 "
-        TMInput = TMInput & CStr(VB6.Format(B2, "0"))
+        TMInput = TMInput & VB6.Format(B2, "0")
         INT2HEXbyte(B1, TMGoodValue)
         IOString = IOString & "12" & TMGoodValue & " "
         IOString = IOString & "11" & "01 1100 "
-        TMInput = TMInput & CStr(VB6.Format(B1, "0"))
+        TMInput = TMInput & VB6.Format(B1, "0")
         INT2HEXbyte(B0, TMGoodValue)
         IOString = IOString & "12" & TMGoodValue & " "
         IOString = IOString & "11" & "01 1100 "
-        TMInput = TMInput & CStr(VB6.Format(B0, "0"))
+        TMInput = TMInput & VB6.Format(B0, "0")
 
         'send the string
         Status = SendCommandToUSB(IOString)
