@@ -145,27 +145,16 @@ Partial Friend Class Main_Renamed
             ' succeeded.
             ConfigData1 = "0000 0000 0000 1B00 1A00 D000"
 			USBResult = SendCommandToUSB(ConfigData1)
-			If USBResult = 0 Then
-				ConvConfigCombo.SelectedIndex = storeconv
-				' Re-applies the restored conversion setting to the board.
-				WriteRegs_Click(eventSender, eventArgs)
-				Wait_Time(100)
-				MainStatusBar.Items.Item(1).Text = "Done reading CFG register"
-				MainStatusBar.Items.Item(1).Text = "Wrote Config Register Data"
-			Else
-				' These early exits restore the saved setting and re-apply it to the board.
-				ConvConfigCombo.SelectedIndex = storeconv
-				WriteRegs_Click(eventSender, eventArgs)
-				Wait_Time(100)
-				MainStatusBar.Items.Item(1).Text = "Error Writing Config Register"
-				Exit Sub
-			End If
+		End If
+		ConvConfigCombo.SelectedIndex = storeconv
+		' Re-applies the restored conversion setting to the board, after a failed send too.
+		WriteRegs_Click(eventSender, eventArgs)
+		Wait_Time(100)
+		If USBResult = 0 Then
+			MainStatusBar.Items.Item(1).Text = "Done reading CFG register"
+			MainStatusBar.Items.Item(1).Text = "Wrote Config Register Data"
 		Else
-			ConvConfigCombo.SelectedIndex = storeconv
-			WriteRegs_Click(eventSender, eventArgs)
-			Wait_Time(100)
 			MainStatusBar.Items.Item(1).Text = "Error Writing Config Register"
-			Exit Sub
 		End If
 		
 	End Sub
