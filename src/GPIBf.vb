@@ -114,10 +114,7 @@ Module GPIBf
             ' Each unit owns one module-level Device. Calling again disposes the previous Device
             ' before replacing the reference.
             If CalvirelNum = 1 Then
-                If Calvirel01Obj.Initialized Then
-                    Calvirel01.Dispose()
-                    Calvirel01Obj.Initialized = False
-                End If
+                If Calvirel01Obj.Initialized Then Calvirel01.Dispose() : Calvirel01Obj.Initialized = False
 
                 Calvirel01 = New NationalInstruments.NI4882.Device(GPIBBoardIdNumber, currentPrimaryAddress, currentSecondaryAddress)
                 DirectCast(Calvirel01, MarshalByRefObject).InitializeLifetimeService()
@@ -131,10 +128,7 @@ Module GPIBf
 
                 RetVal = 1
             ElseIf CalvirelNum = 2 Then
-                If Calvirel02Obj.Initialized Then
-                    Calvirel02.Dispose()
-                    Calvirel02Obj.Initialized = False
-                End If
+                If Calvirel02Obj.Initialized Then Calvirel02.Dispose() : Calvirel02Obj.Initialized = False
                 Calvirel02 = New NationalInstruments.NI4882.Device(GPIBBoardIdNumber, currentPrimaryAddress, currentSecondaryAddress)
                 DirectCast(Calvirel02, MarshalByRefObject).InitializeLifetimeService()
                 Calvirel02.Clear()
