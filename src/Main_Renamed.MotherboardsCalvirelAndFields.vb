@@ -234,7 +234,7 @@ Partial Friend Class Main_Renamed
             ' 5th-derivative window peaks at 1.0 at i = samples / 2.
             overall = 2 * PI / samples
             For i = 0 To samples - 1
-                window(i) = 0.5 - 0.5 * Math.Cos(overall * i)
+                window(i) = 0.54 - 0.46 * Math.Cos(overall * i)
             Next i
         ElseIf VB6.GetItemString(CB2, CB2.SelectedIndex) = "FFT, Blackman Windowing" Then
             overall = 2 * PI / samples

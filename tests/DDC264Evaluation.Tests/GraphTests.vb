@@ -114,6 +114,8 @@ Public Class GraphTests
             Dim blackman = Function(i As Integer) 0.42 - 0.5 * Math.Cos(2 * Math.PI * i / n) + 0.08 * Math.Cos(4 * Math.PI * i / n)
             Assert.Equal("FFT, Rectangular Windowing", Ui.Run(Function() Ui.Main.CB2.Text))
             Assert.Equal(Spectrum(y, Function(i) 1), Drawn().Single().Ys, New Near)
+            Ui.Run(Sub() Ui.Main.CB2.SelectedIndex = Ui.Main.CB2.Items.IndexOf("FFT, Hamming Windowing"))
+            Assert.Equal(Spectrum(y, Function(i) 0.54 - 0.46 * Math.Cos(2 * Math.PI * i / n)), Drawn().Single().Ys, New Near)
             Ui.Run(Sub() Ui.Main.CB2.SelectedIndex = Ui.Main.CB2.Items.IndexOf("FFT, Blackman Windowing"))
             Assert.Equal(Spectrum(y, blackman), Drawn().Single().Ys, New Near)
             Ui.Click(Ui.Run(Function() Ui.Main.FastData))
