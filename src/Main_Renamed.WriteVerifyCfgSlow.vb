@@ -357,9 +357,39 @@ Partial Friend Class Main_Renamed
             Next IOCnt
         End If
         MainStatusBar.Items.Item(2).Text = ""
-        ' The length is 12 only when Bit15Text to Bit12Text were all hidden and every value
-        ' formatted to one digit. Otherwise only the tooltips go back to the placeholder, and the
-        ' colours from the last run stay.
+        ' On the TM chain (16 one-digit values) Bit15 to Bit12 come first. They are compared here
+        ' and cut off, so Bit11 to Bit0 then compare as on the 12-bit chain.
+        If isTM And Len(TMInput) = 16 Then
+            ToolTip1.SetToolTip(Bit15Text, "Input:" & VB.Right(VB.Left(TMInput, 1), 1) & " Top:" & VB.Right(VB.Left(TopComp, 1), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 1), 1))
+            If VB.Right(VB.Left(TMInput, 1), 1) = VB.Right(VB.Left(TopComp, 1), 1) And VB.Right(VB.Left(TMInput, 1), 1) = VB.Right(VB.Left(BottomComp, 1), 1) Then
+                Bit15Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
+            Else
+                Bit15Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
+            End If
+            ToolTip1.SetToolTip(Bit14Text, "Input:" & VB.Right(VB.Left(TMInput, 2), 1) & " Top:" & VB.Right(VB.Left(TopComp, 2), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 2), 1))
+            If VB.Right(VB.Left(TMInput, 2), 1) = VB.Right(VB.Left(TopComp, 2), 1) And VB.Right(VB.Left(TMInput, 2), 1) = VB.Right(VB.Left(BottomComp, 2), 1) Then
+                Bit14Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
+            Else
+                Bit14Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
+            End If
+            ToolTip1.SetToolTip(Bit13Text, "Input:" & VB.Right(VB.Left(TMInput, 3), 1) & " Top:" & VB.Right(VB.Left(TopComp, 3), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 3), 1))
+            If VB.Right(VB.Left(TMInput, 3), 1) = VB.Right(VB.Left(TopComp, 3), 1) And VB.Right(VB.Left(TMInput, 3), 1) = VB.Right(VB.Left(BottomComp, 3), 1) Then
+                Bit13Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
+            Else
+                Bit13Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
+            End If
+            ToolTip1.SetToolTip(Bit12Text, "Input:" & VB.Right(VB.Left(TMInput, 4), 1) & " Top:" & VB.Right(VB.Left(TopComp, 4), 1) & " Bottom:" & VB.Right(VB.Left(BottomComp, 4), 1))
+            If VB.Right(VB.Left(TMInput, 4), 1) = VB.Right(VB.Left(TopComp, 4), 1) And VB.Right(VB.Left(TMInput, 4), 1) = VB.Right(VB.Left(BottomComp, 4), 1) Then
+                Bit12Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&H80000012)
+            Else
+                Bit12Text.ForeColor = System.Drawing.ColorTranslator.FromOle(&HC0)
+            End If
+            TMInput = VB.Mid(TMInput, 5)
+            TopComp = VB.Mid(TopComp, 5)
+            BottomComp = VB.Mid(BottomComp, 5)
+        End If
+        ' The length is 12 when every value formatted to one digit. Otherwise only the tooltips go
+        ' back to the placeholder, and the colours from the last run stay.
         If Len(TMInput) = 12 Then
             ' Position 1 of TMInput is Bit11 and position 12 is Bit0. Only the first 12 of the 16
             ' characters read into TopComp and BottomComp are compared.

@@ -78,7 +78,7 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub WriteCfgSlowShiftsEachBitThroughBothDiesOfA12BitCardAndReadsItBack()
+    Public Sub WriteCfgSlowShiftsEachBitThroughBothDiesOfA12BitAnd16BitCardAndReadsItBack()
         Dim bit4ReadBack = Function()
                                Ui.Fire(Ui.Main, "WriteVerfCFG_Click")
                                Assert.Equal("Wrote Config Register Data", Ui.Status)
@@ -102,8 +102,18 @@ Public Class RegisterTests
                    End Sub)
             Ui.Fire(Ui.Main, "Bit4Text_Toggle")
             Assert.Equal("Input:0 Top:0 Bottom:0", bit4ReadBack())
+            ' The DDC264 card's 16-bit (TM) chain: Bit15 to Bit12 come first.
             Ui.Run(Sub() Ui.Main.DaughterCardCombo.SelectedIndex = 0)
-            Assert.Equal("Explanation of error", bit4ReadBack())
+            Ui.Fire(Ui.Main, "Bit4Text_Toggle")
+            Assert.Equal("Input:1 Top:1 Bottom:1", bit4ReadBack())
+            Ui.Fire(Ui.Main, "Bit4Text_Toggle")
+            Ui.Run(Sub()
+                       Dim m = Ui.Main
+                       Assert.Equal("Input:0 Top:0 Bottom:0", m.ToolTip1.GetToolTip(m.Bit15Text))
+                       For Each bit In {m.Bit15Text, m.Bit12Text, m.Bit11Text, m.Bit0Text}
+                           Assert.Equal(ColorTranslator.FromOle(&H80000012), bit.ForeColor)
+                       Next
+                   End Sub)
         Finally
             Ui.Run(Sub()
                        Ui.Main.DaughterCardCombo.SelectedIndex = 0
