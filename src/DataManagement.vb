@@ -212,7 +212,8 @@ Partial Module DataManagement
         ' this is probably done via an Open File Dialog class.
         On Error GoTo LfileErr
 
-        Main_Renamed.OpenFileDialog1.ShowDialog()
+        ' Cancel raises 32755, the user-cancel error that LfileErr handles.
+        If Main_Renamed.OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Err.Raise(32755)
         FileIP = Main_Renamed.OpenFileDialog1.FileName
         CharIP = Dir(FileIP) ' I have this to avoid FileNotFound ERror 
 
@@ -502,10 +503,12 @@ quit:
 
 LfileErr:
         Dim X As String
-        X = GetErrMsgTxt(Err.Number)
+        ' The number is kept first: GetErrMsgTxt has its own handler, and calling it clears Err.
+        Dim ErrNum As Integer = Err.Number
+        X = GetErrMsgTxt(ErrNum)
         ' 32755 is treated as a user cancel and gets no message box. Any other run-time error
         ' shows the current ErrMessage, which names the step that failed.
-        If (Err.Number = 32755) Then
+        If (ErrNum = 32755) Then
             LoadDataFromFile.ErrCode = FunctionReturnStatus.ErrUserCancel
             LoadDataFromFile.ErrMessage = "Load Data Cancelled."
             Main_Renamed.MainStatusBar.Items.Item(1).Text = "Load Data Cancelled."
@@ -580,10 +583,10 @@ LfileErr:
             For llcounter = 0 To DS_Item - 1
                 ddcData(i_).Xaddr(llcounter) = 0
                 ddcData(i_).Xdat(llcounter) = llcounter + 1
-                ' Sample k of set c comes from index c + 64*k; for example, set 3, sample 2 reads
-                ' index 131. The highest index read is 127 + 127*64 = 8255, so the buffer must
+                ' Sample k of set c comes from index c + 128*k; for example, set 3, sample 2 reads
+                ' index 259. The highest index read is 127 + 127*128 = 16383, so the buffer must
                 ' reach that index.
-                ddcData(i_).Ydat(llcounter) = USB_Arr_Data(i_ + (llcounter * 64))
+                ddcData(i_).Ydat(llcounter) = USB_Arr_Data(i_ + (llcounter * NumDataSets))
             Next llcounter
 
             ddcData(i_).Items = DS_Item

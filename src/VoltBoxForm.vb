@@ -57,7 +57,7 @@ Friend Class VoltBoxForm
             CDvColorOpen.FileName = "Lin_Soll_Sp_counts_01.txt"
             CDvColorSave.FileName = "Lin_Soll_Sp_counts_01.txt"
 
-            CDvColorOpen.ShowDialog()
+            If CDvColorOpen.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Err.Raise(32755)
             Filename = CDvColorOpen.FileName
 
             File = Dir(Filename)
@@ -197,8 +197,10 @@ CancelledExit:
 ' Any runtime error lands here. 32755 is handled as a dialog cancel. Closing both file numbers
 ' lets a later run open 1 and 2 again.
 ErrHandler: 'User pressed Cancel button
-            ErrDlgMsg = GetErrMsgTxt(Err.Number)
-            If Err.Number = 32755 Then 'CommonDialog cancelled
+            ' The number is kept first: GetErrMsgTxt has its own handler, and calling it clears Err.
+            Dim ErrNum As Integer = Err.Number
+            ErrDlgMsg = GetErrMsgTxt(ErrNum)
+            If ErrNum = 32755 Then 'CommonDialog cancelled
                 Main_Renamed.MainStatusBar.Items(1).Text = "Load Data Cancelled."
             Else
                 MsgBox(ErrDlgMsg)

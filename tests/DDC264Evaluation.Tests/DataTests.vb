@@ -173,12 +173,18 @@ Public Class DataTests
     End Sub
 
     <Fact>
-    Public Sub ACancelledLoadEndsWithItsMessageAndLeavesNoDataToSave()
+    Public Sub ACancelledLoadKeepsTheDataAndAFailedLoadLeavesNoneToSave()
         Dim file = Path.Combine(Path.GetTempPath(), "ddc264-data-" & Guid.NewGuid().ToString("N") & ".csv")
         Dim sets = Ui.Run(Function() DataManagement.NumDataSets)
         Dim graphable = Ui.Run(Function() GlobalVars.GraphableData)
         Try
-            Assert.StartsWith("Error opening file: Error 53: File not found", Ui.Fire(Ui.Main, "DataLoad_Click").Single())
+            Assert.Empty(Ui.Fire(Ui.Main, "DataLoad_Click"))
+            Assert.Equal("Load Data Cancelled.", Ui.Status)
+            Assert.Equal({sets, graphable}, Ui.Run(Function() New Object() {DataManagement.NumDataSets, GlobalVars.GraphableData}))
+            IO.File.WriteAllText(file, Environment.NewLine)
+            Ui.Files.Enqueue(file)
+            Assert.Equal({"DataManagement.LoadDataFromFile():Undecodable String Found"}, Ui.Fire(Ui.Main, "DataLoad_Click"))
+            IO.File.Delete(file)
             Ui.Files.Enqueue(file)
             Assert.Empty(Ui.Fire(Ui.Main, "DataSave_Click"))
             Assert.Equal("Error saving non-existent data", Ui.Status)

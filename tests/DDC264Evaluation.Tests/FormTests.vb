@@ -90,6 +90,13 @@ Public Class FormTests
             Assert.Equal({"out_000000_p1_500000.tab", "out_000001_n0_250000.tab", "out_000002_p0_500000.tab"},
                          Directory.GetFiles(dir, "*.tab").Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n))
             Assert.Contains("step(3 of 3) applied  .5 and waited 0.001 seconds.", Items(f.StatusList).Last())
+            ' Cancel in either file dialog stops the test without a message.
+            Assert.Empty(Ui.Click(f.RunTest))
+            Assert.Equal("Load Data Cancelled.", Ui.Status)
+            Ui.Files.Enqueue(volts)
+            Ui.Run(Sub() Ui.Main.MainStatusBar.Items(1).Text = "")
+            Assert.Empty(Ui.Click(f.RunTest))
+            Assert.Equal("Load Data Cancelled.", Ui.Status)
         Finally
             Ui.Run(Sub() f.Close())
             Directory.Delete(dir, True)
