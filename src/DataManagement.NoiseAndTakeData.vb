@@ -507,8 +507,8 @@ EndOfLoop:
             ddcData(k).Ybits = ByteCount
             ddcData(k).Ycal = FormatYcal(ByteCount)
 
-            ' This can be fractional when the word count is not a multiple of 2N.
-            ddcData(k).Items = CDbl(ArraySizeEstimate) / (NumChannels * 2)
+            ' Words past NumChannels * Acount were not stored, and a part frame gives no sample.
+            ddcData(k).Items = Int(Math.Min(ArraySizeEstimate, NumChannels * Acount) / (NumChannels * 2))
 
             ddcData(k).Xaddr = Nothing      'Dispose of this arrays data.
             ddcData(k).Xdat = Nothing
@@ -594,6 +594,8 @@ EndOfLoop:
 
 CancelRead:
         TakingData = False
+        GlobalVars.XilinxTakingData = False
+        Main_Renamed.TimeOutTimer.Enabled = False
         TakeData.ErrMessage = "Cancelled read"
 
         Data = Nothing
@@ -604,6 +606,7 @@ CancelRead:
 
 USBError:
         TakingData = False
+        GlobalVars.ReadingDataFromXilinx = False
         TakeData.ErrMessage = "USB error"
 
         Data = Nothing
@@ -615,6 +618,7 @@ USBError:
 
 OHNO:
         TakingData = False
+        GlobalVars.ReadingDataFromXilinx = False
         Data = Nothing
         ConvData = Nothing
         System.GC.Collect() 'send appropriate message to garbage collector

@@ -258,7 +258,8 @@ ErrHandler:
         ErrMsg = GetErrMsgTxt(Err.Number)
         MainStatusBar.Items(1).Text = "Error Saving Setup"
         MsgBox(ErrMsg)
-        Resume Next
+        ' The save stops here and returns -1; the setup file is closed if it was opened.
+        FileClose(1)
 
     End Function
     Public Function ParseLine(ByVal InputString As String) As Integer

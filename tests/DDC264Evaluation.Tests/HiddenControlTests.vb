@@ -62,6 +62,7 @@ Public Class HiddenControlTests
                End Sub)
         Assert.Equal(Ppm(0), SummaryAverage(Ui.Run(Function() Ui.Main.SummaryList), "256A"))
 
+        Dim reads = Ui.Run(Function() Ui.Main.nDvalidRead.Text)
         Ui.Run(Sub() Ui.Main.SimData.Checked = True)
         Try
             Assert.Empty(Ui.Fire(Ui.Main, "TakeAndPlotDataButton_Click"))
@@ -70,8 +71,20 @@ Public Class HiddenControlTests
             Assert.All(faked.Skip(256), Sub(y) Assert.InRange(y, 4116 - 13.25, 4116 + 13.25))
             Assert.Equal(Ppm(256), SummaryAverage(Ui.Run(Function() Ui.Main.SummaryList2), "256B"))
             Assert.Equal(512, Ui.Run(Function() Ui.Main.zg1.GraphPane.CurveList(0).Points.Count))
+            ' An odd read count: each set holds the 32 whole samples it was given.
+            Ui.Run(Sub()
+                       Ui.Main.SimData.Checked = False
+                       Ui.Main.nDvalidRead.Text = "65"
+                   End Sub)
+            Ui.Click(Ui.Run(Function() Ui.Main.WriteRegs))
+            Assert.Empty(Ui.Fire(Ui.Main, "TakeAndPlotDataButton_Click"))
+            Assert.Equal(32.0, Ui.Run(Function() DataManagement.ddcData(0).Items))
         Finally
-            Ui.Run(Sub() Ui.Main.SimData.Checked = False)
+            Ui.Run(Sub()
+                       Ui.Main.SimData.Checked = False
+                       Ui.Main.nDvalidRead.Text = reads
+                   End Sub)
+            Ui.Click(Ui.Run(Function() Ui.Main.WriteRegs))
         End Try
     End Sub
 
@@ -88,6 +101,7 @@ Public Class HiddenControlTests
             Ui.Click(Ui.Run(Function() Ui.Main.RefreshAllButton))
             Assert.Equal({"DataManagement.Takedata(): Cancelled read"}, Ui.Fire(Ui.Main, "TakeAndPlotDataButton_Click"))
             Assert.Equal("Error Taking Data.", Ui.Status)
+            Assert.False(Ui.Run(Function() Ui.Main.TimeOutTimer.Enabled))
             Ui.Run(Sub()
                        user.Dispose()
                        Ui.Main.HardwareTriggerCombo.SelectedIndex = 0
@@ -304,6 +318,10 @@ Public Class HiddenControlTests
             Assert.Equal("Setup Saved.", Ui.Status)
             Dim lines = IO.File.ReadAllLines(file)
             Assert.Equal({"bit3text,1,", "bit2text,0,", "bit1text,1,", "bit0text,0,"}, lines.Where(Function(l) l Like "bit[0-3]text,*"))
+            ' A file that can't be written: one message, and no "Setup Saved."
+            Ui.Files.Enqueue("/sys/ddc264-setup.csv")
+            Assert.Single(Ui.Fire(Ui.Main, "SaveSetupAsToolStripMenuItem_Click"))
+            Assert.Equal("Error Saving Setup", Ui.Status)
         Finally
             Ui.Fire(Ui.Main, "Bit3Text_Toggle")
             Ui.Fire(Ui.Main, "Bit1Text_Toggle")
