@@ -510,9 +510,9 @@ Module GPIBfunctions
             MsgBox("Error setting up AUTORANGE of HP_3245A at address " & HP3245Anum.GPIBAddress & "!", MsgBoxStyle.Critical)
             Return Result
         End If
-        '  Set Range
-        If Range = 1 Then
-            WrtCmd = "RANGE AUTO"
+        '  Set Range: 1 sends AUTO, and 0, 3 and 4 the 10 V, 32 V and 100 V ranges.
+        If Range = 1 Or Range = 0 Or Range = 3 Or Range = 4 Then
+            WrtCmd = "RANGE " & Choose(Range + 1, "10", "AUTO", "", "32", "100")
             VBIB32.ibwrt(HP3245Anum.Device, WrtCmd)
             If (GlobalVars.ibsta And &H8000) Then
                 MsgBox("Error setting up RANGE of HP_3245A at address " & HP3245Anum.GPIBAddress & "!", MsgBoxStyle.Critical)
